@@ -1,0 +1,53 @@
+Partial Class Form12
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LUSW As System.Windows.Forms.Label
+    Friend WithEvents LUHELP As System.Windows.Forms.Label
+    Friend WithEvents LUSWT As System.Windows.Forms.Label
+    Friend WithEvents LUHELPT As System.Windows.Forms.Label
+    Friend WithEvents UDlClose As System.Windows.Forms.Label
+    Friend WithEvents THFSt As System.Windows.Forms.Timer
+    Friend WithEvents Zllbl As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents TimerInt As System.Windows.Forms.Timer
+    Friend WithEvents F12Dk1 As System.Windows.Forms.Label
+    Friend WithEvents F12DemoS As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents F12Ball As System.Windows.Forms.Label
+    Friend WithEvents F12B1 As System.Windows.Forms.Label
+    Friend WithEvents UPDATEEND As System.Windows.Forms.Label
+    Friend WithEvents F12B2 As System.Windows.Forms.Label
+    Friend WithEvents F12A1 As System.Windows.Forms.Label
+    Friend WithEvents F12A2 As System.Windows.Forms.Label
+    Friend WithEvents F12B3 As System.Windows.Forms.Label
+    Friend WithEvents F12A3 As System.Windows.Forms.Label
+    Friend WithEvents F12B4 As System.Windows.Forms.Label
+    Friend WithEvents F12A4 As System.Windows.Forms.Label
+    Friend WithEvents F12B5 As System.Windows.Forms.Label
+    Friend WithEvents F12A5 As System.Windows.Forms.Label
+    Friend WithEvents F12B6 As System.Windows.Forms.Label
+    Friend WithEvents F12A6 As System.Windows.Forms.Label
+    Friend WithEvents F12B7 As System.Windows.Forms.Label
+    Friend WithEvents F12A7 As System.Windows.Forms.Label
+    Friend WithEvents F12B8 As System.Windows.Forms.Label
+    Friend WithEvents F12A8 As System.Windows.Forms.Label
+    Friend WithEvents F12B9 As System.Windows.Forms.Label
+    Friend WithEvents F12A9 As System.Windows.Forms.Label
+    Friend WithEvents F12B10 As System.Windows.Forms.Label
+    Friend WithEvents F12A10 As System.Windows.Forms.Label
+    Friend WithEvents F12D1 As System.Windows.Forms.Label
+    Friend WithEvents F12D2 As System.Windows.Forms.Label
+    Friend WithEvents F12D3 As System.Windows.Forms.Label
+    Friend WithEvents F12D4 As System.Windows.Forms.Label
+    Friend WithEvents F12D5 As System.Windows.Forms.Label
+    Friend WithEvents F12D6 As System.Windows.Forms.Label
+    Friend WithEvents F12D7 As System.Windows.Forms.Label
+    Friend WithEvents F12D8 As System.Windows.Forms.Label
+    Friend WithEvents F12D9 As System.Windows.Forms.Label
+    Friend WithEvents F12D10 As System.Windows.Forms.Label
+    Friend WithEvents F12U1 As System.Windows.Forms.TextBox
+    Friend WithEvents F12U2 As System.Windows.Forms.TextBox
+    Friend WithEvents F12U3 As System.Windows.Forms.TextBox
+    Friend WithEvents F12U4 As System.Windows.Forms.TextBox
+    Friend WithEvents F12U5 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class GSentw
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,2 @@
+Partial Module Glvar
+End Module

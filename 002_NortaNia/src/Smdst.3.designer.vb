@@ -1,0 +1,54 @@
+Partial Class Smdst
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SmVerf10 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf11 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf12 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf13 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf14 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf15 As System.Windows.Forms.Label
+    Friend WithEvents SmVerf16 As System.Windows.Forms.Label
+    Friend WithEvents SmTgclac As System.Windows.Forms.Button
+    Friend WithEvents SmsvT As System.Windows.Forms.Button
+    Friend WithEvents SmVT As System.Windows.Forms.Button
+    Friend WithEvents SmabPr As System.Windows.Forms.Button
+    Friend WithEvents paAusgabe As System.Windows.Forms.Panel
+    Friend WithEvents SmDA As System.Windows.Forms.Button
+    Friend WithEvents SmDB As System.Windows.Forms.Button
+    Friend WithEvents SmDC As System.Windows.Forms.Button
+    Friend WithEvents Sm1F3F As System.Windows.Forms.Button
+    Friend WithEvents SmSKE As System.Windows.Forms.Button
+    Friend WithEvents SmSaz As System.Windows.Forms.Button
+    Friend WithEvents Smreset As System.Windows.Forms.Button
+    Friend WithEvents SmBasiswert As System.Windows.Forms.Label
+    Friend WithEvents SmDatum As System.Windows.Forms.Label
+    Friend WithEvents SmBoerse As System.Windows.Forms.Label
+    Friend WithEvents SmLBoerse As System.Windows.Forms.Label
+    Friend WithEvents SmLBasiswert As System.Windows.Forms.Label
+    Friend WithEvents SmLDatum As System.Windows.Forms.Label
+    Friend WithEvents Sm3D As System.Windows.Forms.Button
+    Friend WithEvents SmFk As System.Windows.Forms.Button
+    Friend WithEvents SmABCaus As System.Windows.Forms.Panel
+    Friend WithEvents Fzuo As System.Windows.Forms.Panel
+    Friend WithEvents SMUWrt As System.Windows.Forms.Label
+    Friend WithEvents SmLUWrt As System.Windows.Forms.Label
+    Friend WithEvents SmDaz As System.Windows.Forms.Button
+    Friend WithEvents SmSystlfzt As System.Windows.Forms.Label
+    Friend WithEvents SmSlA As System.Windows.Forms.Label
+    Friend WithEvents SmSlAT As System.Windows.Forms.Label
+    Friend WithEvents SmBtA As System.Windows.Forms.Label
+    Friend WithEvents SmBtB As System.Windows.Forms.Label
+    Friend WithEvents SmBtC As System.Windows.Forms.Label
+    Friend WithEvents SmSLklO As System.Windows.Forms.Label
+    Friend WithEvents SmSLllO As System.Windows.Forms.Label
+    Friend WithEvents SmSklO As System.Windows.Forms.Label
+    Friend WithEvents SmSllO As System.Windows.Forms.Label
+    Friend WithEvents Sm3Mr As System.Windows.Forms.Label
+    Friend WithEvents SmLslr As System.Windows.Forms.Label
+    Friend WithEvents Smskr As System.Windows.Forms.Label
+    Friend WithEvents Smslr As System.Windows.Forms.Label
+    Friend WithEvents SmLpkr As System.Windows.Forms.Label
+    Friend WithEvents SmLplr As System.Windows.Forms.Label
+    Friend WithEvents Smpkr As System.Windows.Forms.TextBox
+    Friend WithEvents Smplr As System.Windows.Forms.TextBox
+End Class

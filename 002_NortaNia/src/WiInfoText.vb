@@ -1,0 +1,15 @@
+Public Class WiInfoText
+    Private Sub WiInfoText_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub WiText_Click(sender As Object, e As EventArgs) Handles WiText.Click
+        ' Without the file, clicking leaves the clipboard unchanged.
+        If System.IO.File.Exists(Glvar.Tp_20T) Then
+            ' An empty file makes Clipboard.SetText throw.
+            Clipboard.SetText(My.Computer.FileSystem.ReadAllText(Glvar.Tp_20T))
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class fmStrategie
+    Inherits System.Windows.Forms.Form
+
+
+End Class
