@@ -1,4 +1,3 @@
-Imports OTDBM
 Partial Module Ausgabe
 
     Private Function Zinsausgabe(ByVal i As Integer) As String

@@ -2,8 +2,6 @@ Option Strict On
 Option Explicit On
 Option Infer Off
 
-Imports Ot._022_Allgemeine_Funktionen.API_Funktionen
-Imports Ot._022_Allgemeine_Funktionen.General
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Partial Public Class BtVerlf

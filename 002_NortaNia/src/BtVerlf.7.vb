@@ -1,5 +1,4 @@
 Imports System.Drawing.Drawing2D
-Imports OTDatabaseModuleT.OTDBMT
 
 Partial Public Class BtVerlf
     Inherits System.Windows.Forms.Form

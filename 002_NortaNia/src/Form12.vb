@@ -1,7 +1,3 @@
-Imports OptBrchngn.Meldungen
-Imports OptBrchngn.Fensterbewegen
-Imports OptBrchngn.Formatierungen
-Imports OTDatabaseModuleT.OTGlobal
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form12

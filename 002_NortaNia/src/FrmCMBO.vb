@@ -5,17 +5,10 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports OptBrchngn
 Imports OTDatabaseModuleT
 Imports NortaNia.GSstrukt
-Imports NortaNia.SKomponent
-Imports NortaNia.Winapi
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmCMBO
     Inherits System.Windows.Forms.Form
-
-    Structure AErg
-        Dim AnfKurs As Single
-        Dim EndKurs As Single
-    End Structure
 
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms.DataVisualization.Charting 'ChartValueType
-Imports OtdbccsModule
 
 Partial Public Class GSentw
     Inherits System.Windows.Forms.Form

@@ -28,17 +28,9 @@ Partial Public Class GSentw
 
 #Region "Globale Definitionen"
     ''' <summary>
-    ''' The trailing As Color applies to every name in this list, so a name added anywhere in it is
-    ''' also a Color. Fields not yet assigned hold Color.Empty.
+    ''' The other colours of this window are set in GSentw.2.vb; Wfb is assigned in GSentw.10.vb.
     ''' </summary>
-    Dim VDMHg, VDMCg, VDMMf, VDMWs, VDMSt, VDMFb _
-            , VDMHgNO, GSeP4H, VfbrN, Transp, VDMWsN As Color
-
-    ''' <summary>
-    ''' As above, all fourteen names here are Color.
-    ''' </summary>
-    Dim PG9iBC, PG9Tl, P79SLFc, PG9HgF, GP9LRZHg, GP5LHg, GP6Hg _
-         , GP9StWgg, GP9StWgr, GP9LBcg, GP9LBcr, GP9LFCP, GP9LFCH, Wfb As Color
+    Dim Wfb As Color
 
 
 #End Region

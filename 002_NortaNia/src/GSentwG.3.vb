@@ -4,11 +4,7 @@ Imports System.Math
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports Microsoft.Win32
-Imports OptionBewertung
 Partial Module GSentwG
-    Public Const GFAstx As Int32 = 46, GFAsto As Int32 = 25, GFAstu As Int32 = 35
-    Private ZfMx As Int32
-    Private ZfMy As Int32
     Private Function Sersm(vx As Single, ax As Single, fx As Single, zx As Single, vy As Single, ay As Single, fy As Single, zy As Single, nw As Single) As Char
         If (EBrse = "FBRSE_10" Or BUlBrse = "B3") And GP9Udlb > 1000 Then Return "z"
         ' An x of exactly 0 counts as no point. Any point on or past the upper x border or either

@@ -1,6 +1,3 @@
-Imports OTDatabaseT.StpvT
-Imports OptBrchngn.Txs
-Imports OTDatabaseT
 Imports OptBrchngn
 Partial Public Class Smdst
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Windows.Forms
-Imports OTDatabaseLib
 Partial Public Class fmStrategie
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,3 @@
-Imports OTFastReadNT
-Imports OTDBA
 
 Imports Microsoft.VisualBasic.DateAndTime
 

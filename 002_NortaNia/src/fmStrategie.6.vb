@@ -1,5 +1,3 @@
-Imports OTDBM
-Imports OptionsBewertung
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Partial Public Class fmStrategie
