@@ -349,15 +349,11 @@ Partial Module Ausgabe
     Public Function MauswA(ByVal Hdt As Integer, ByVal Brse As String, ByVal Markt As String) As String()
         ' The result always holds three entries: the text from DItS, the exchange display name and
         ' the market.
-        ReDim MauswA(2)
         ' Codes not listed here pass through unchanged.
         If Brse = "EUREX_1" Then Brse = "EUREX"
         If Brse = "FBRSE_8" Then Brse = "CME"
         If Brse = "FBRSE_9" Then Brse = "CBOE"
         If Brse = "FBRSE_10" Then Brse = "B3 - BVS."
-        MauswA(0) = DItS(Hdt, 5)
-        MauswA(1) = Brse
-        MauswA(2) = Markt
-        Return MauswA
+        Return New String() {DItS(Hdt, 5), Brse, Markt}
     End Function
 End Module

@@ -271,7 +271,7 @@ Partial Public Class BtVerlf
             Else
                 AwP1LGV.ForeColor = Vfbr : Strq1 = TAuwV
             End If
-            Strq1 = Strq1 & " " & DItS(XH0GVDatum) & "   " & vbCrLf & XH0Curr & Format(XH0GV, "0.00") & "   "
+            Strq1 = Strq1 & " " & DItS(XH0GVDatum, 7) & "   " & vbCrLf & XH0Curr & Format(XH0GV, "0.00") & "   "
             AwP1LGV.Text = Strq1
             Dim Zwst As Single = EVortrag
             ' For BUlBrse "B3" the carry-over shown is EVortrBov plus EDivBov instead of EVortrag.
@@ -335,7 +335,7 @@ Partial Public Class BtVerlf
             If AwP1BFll = "i" Then AwP1Bl.Image = HFStart.GSeGiR : AwP1Bl.ForeColor = Vsf _
             Else AwP1Bl.Image = HFStart.GSeGaR : AwP1Bl.ForeColor = Bgw
 
-            If AwP1BFlT = "a" Then AwP1LDt.Text = DItS(XH0TrDt) Else AwP1LDt.Text = " -  -  - "
+            If AwP1BFlT = "a" Then AwP1LDt.Text = DItS(XH0TrDt, 7) Else AwP1LDt.Text = " -  -  - "
 
             If YH0OpA = 0 Then
                 AwP1C1A.Text = " " & TAusw2 & "A"
@@ -425,7 +425,7 @@ Partial Public Class BtVerlf
             End If
         End If
 
-        Y31TX = TAusw3 & DItS(X1) & "   " & vbCrLf
+        Y31TX = TAusw3 & DItS(X1, 7) & "   " & vbCrLf
         If YH0G(FkIx) >= 0 Then Y31TX = Y31TX & Tausw5 & ":" Else Y31TX = Y31TX & Tausw6 & ":"
         ' Left padding so the values line up. The width is 16 minus the length of the value plus
         ' its three trailing spaces, and at least 1. For 12.34 that is 16 - 8 = 8 spaces.

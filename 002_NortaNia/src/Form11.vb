@@ -14,7 +14,7 @@ Public Class Form11
         Me.Top = YHFStart
         InfoLabel.BackColor = Bgc
         Me.Refresh()
-        fs = New System.IO.FileStream(Tp_20, 3)
+        fs = New System.IO.FileStream(Tp_20, System.IO.FileMode.Open)
         sw = New System.IO.StreamReader(fs)
         Do While sw.Peek <> -1
             Infotext = sw.ReadToEnd

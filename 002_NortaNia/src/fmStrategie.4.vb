@@ -21,22 +21,22 @@ COTrade2.Click, COTrade1.Click
         ' below exactly, because the comparison is case-sensitive.
         Dim cob As String = sender.name.ToString
 
-        If cob = "COTrade1" Then Eingabe("O", 1, "Trade")
-        If cob = "COTrade2" Then Eingabe("O", 2, "Trade")
-        If cob = "COTrade3" Then Eingabe("O", 3, "Trade")
-        If cob = "COTrade4" Then Eingabe("O", 4, "Trade")
-        If cob = "COTrade5" Then Eingabe("O", 5, "Trade")
-        If cob = "COTrade6" Then Eingabe("O", 6, "Trade")
-        If cob = "COTrade7" Then Eingabe("O", 7, "Trade")
-        If cob = "COTrade8" Then Eingabe("O", 8, "Trade")
-        If cob = "COTrade9" Then Eingabe("O", 9, "Trade")
-        If cob = "COTrade10" Then Eingabe("O", 10, "Trade")
-        If cob = "COTrade11" Then Eingabe("O", 11, "Trade")
-        If cob = "COTrade12" Then Eingabe("O", 12, "Trade")
-        If cob = "COTrade13" Then Eingabe("O", 13, "Trade")
-        If cob = "COTrade14" Then Eingabe("O", 14, "Trade")
-        If cob = "COTrade15" Then Eingabe("O", 15, "Trade")
-        If cob = "COTrade16" Then Eingabe("O", 16, "Trade")
+        If cob = "COTrade1" Then Eingabe("O", 1, "Trade", "", "")
+        If cob = "COTrade2" Then Eingabe("O", 2, "Trade", "", "")
+        If cob = "COTrade3" Then Eingabe("O", 3, "Trade", "", "")
+        If cob = "COTrade4" Then Eingabe("O", 4, "Trade", "", "")
+        If cob = "COTrade5" Then Eingabe("O", 5, "Trade", "", "")
+        If cob = "COTrade6" Then Eingabe("O", 6, "Trade", "", "")
+        If cob = "COTrade7" Then Eingabe("O", 7, "Trade", "", "")
+        If cob = "COTrade8" Then Eingabe("O", 8, "Trade", "", "")
+        If cob = "COTrade9" Then Eingabe("O", 9, "Trade", "", "")
+        If cob = "COTrade10" Then Eingabe("O", 10, "Trade", "", "")
+        If cob = "COTrade11" Then Eingabe("O", 11, "Trade", "", "")
+        If cob = "COTrade12" Then Eingabe("O", 12, "Trade", "", "")
+        If cob = "COTrade13" Then Eingabe("O", 13, "Trade", "", "")
+        If cob = "COTrade14" Then Eingabe("O", 14, "Trade", "", "")
+        If cob = "COTrade15" Then Eingabe("O", 15, "Trade", "", "")
+        If cob = "COTrade16" Then Eingabe("O", 16, "Trade", "", "")
 
         ' Or only adds bits 0x20 and 0x01 and keeps any bits already set. For example, 0x02 Or
         ' 0x21 gives 0x23.
@@ -60,22 +60,22 @@ COAktion4.Click, COAktion5.Click, COAktion6.Click, COAktion7.Click
         If Sht = "i" Then Exit Sub
         Dim cob As String = sender.name.ToString
 
-        If cob = "COAktion1" Then Eingabe("O", 1, "Aktion")
-        If cob = "COAktion2" Then Eingabe("O", 2, "Aktion")
-        If cob = "COAktion3" Then Eingabe("O", 3, "Aktion")
-        If cob = "COAktion4" Then Eingabe("O", 4, "Aktion")
-        If cob = "COAktion5" Then Eingabe("O", 5, "Aktion")
-        If cob = "COAktion6" Then Eingabe("O", 6, "Aktion")
-        If cob = "COAktion7" Then Eingabe("O", 7, "Aktion")
-        If cob = "COAktion8" Then Eingabe("O", 8, "Aktion")
-        If cob = "COAktion9" Then Eingabe("O", 9, "Aktion")
-        If cob = "COAktion10" Then Eingabe("O", 10, "Aktion")
-        If cob = "COAktion11" Then Eingabe("O", 11, "Aktion")
-        If cob = "COAktion12" Then Eingabe("O", 12, "Aktion")
-        If cob = "COAktion13" Then Eingabe("O", 13, "Aktion")
-        If cob = "COAktion14" Then Eingabe("O", 14, "Aktion")
-        If cob = "COAktion15" Then Eingabe("O", 15, "Aktion")
-        If cob = "COAktion16" Then Eingabe("O", 16, "Aktion")
+        If cob = "COAktion1" Then Eingabe("O", 1, "Aktion", "", "")
+        If cob = "COAktion2" Then Eingabe("O", 2, "Aktion", "", "")
+        If cob = "COAktion3" Then Eingabe("O", 3, "Aktion", "", "")
+        If cob = "COAktion4" Then Eingabe("O", 4, "Aktion", "", "")
+        If cob = "COAktion5" Then Eingabe("O", 5, "Aktion", "", "")
+        If cob = "COAktion6" Then Eingabe("O", 6, "Aktion", "", "")
+        If cob = "COAktion7" Then Eingabe("O", 7, "Aktion", "", "")
+        If cob = "COAktion8" Then Eingabe("O", 8, "Aktion", "", "")
+        If cob = "COAktion9" Then Eingabe("O", 9, "Aktion", "", "")
+        If cob = "COAktion10" Then Eingabe("O", 10, "Aktion", "", "")
+        If cob = "COAktion11" Then Eingabe("O", 11, "Aktion", "", "")
+        If cob = "COAktion12" Then Eingabe("O", 12, "Aktion", "", "")
+        If cob = "COAktion13" Then Eingabe("O", 13, "Aktion", "", "")
+        If cob = "COAktion14" Then Eingabe("O", 14, "Aktion", "", "")
+        If cob = "COAktion15" Then Eingabe("O", 15, "Aktion", "", "")
+        If cob = "COAktion16" Then Eingabe("O", 16, "Aktion", "", "")
 
         ' Sets the same bits as a trade change (0x20 and 0x01).
         GrSmARef = (GrSmARef Or CShort(&H21))
@@ -95,22 +95,22 @@ COAktion4.Click, COAktion5.Click, COAktion6.Click, COAktion7.Click
 
         If Sht = "i" Then Exit Sub
         Dim cob As String = sender.name.ToString
-        If cob = "COTyp1" Then Eingabe("O", 1, "Typ")
-        If cob = "COTyp2" Then Eingabe("O", 2, "Typ")
-        If cob = "COTyp3" Then Eingabe("O", 3, "Typ")
-        If cob = "COTyp4" Then Eingabe("O", 4, "Typ")
-        If cob = "COTyp5" Then Eingabe("O", 5, "Typ")
-        If cob = "COTyp6" Then Eingabe("O", 6, "Typ")
-        If cob = "COTyp7" Then Eingabe("O", 7, "Typ")
-        If cob = "COTyp8" Then Eingabe("O", 8, "Typ")
-        If cob = "COTyp9" Then Eingabe("O", 9, "Typ")
-        If cob = "COTyp10" Then Eingabe("O", 10, "Typ")
-        If cob = "COTyp11" Then Eingabe("O", 11, "Typ")
-        If cob = "COTyp12" Then Eingabe("O", 12, "Typ")
-        If cob = "COTyp13" Then Eingabe("O", 13, "Typ")
-        If cob = "COTyp14" Then Eingabe("O", 14, "Typ")
-        If cob = "COTyp15" Then Eingabe("O", 15, "Typ")
-        If cob = "COTyp16" Then Eingabe("O", 16, "Typ")
+        If cob = "COTyp1" Then Eingabe("O", 1, "Typ", "", "")
+        If cob = "COTyp2" Then Eingabe("O", 2, "Typ", "", "")
+        If cob = "COTyp3" Then Eingabe("O", 3, "Typ", "", "")
+        If cob = "COTyp4" Then Eingabe("O", 4, "Typ", "", "")
+        If cob = "COTyp5" Then Eingabe("O", 5, "Typ", "", "")
+        If cob = "COTyp6" Then Eingabe("O", 6, "Typ", "", "")
+        If cob = "COTyp7" Then Eingabe("O", 7, "Typ", "", "")
+        If cob = "COTyp8" Then Eingabe("O", 8, "Typ", "", "")
+        If cob = "COTyp9" Then Eingabe("O", 9, "Typ", "", "")
+        If cob = "COTyp10" Then Eingabe("O", 10, "Typ", "", "")
+        If cob = "COTyp11" Then Eingabe("O", 11, "Typ", "", "")
+        If cob = "COTyp12" Then Eingabe("O", 12, "Typ", "", "")
+        If cob = "COTyp13" Then Eingabe("O", 13, "Typ", "", "")
+        If cob = "COTyp14" Then Eingabe("O", 14, "Typ", "", "")
+        If cob = "COTyp15" Then Eingabe("O", 15, "Typ", "", "")
+        If cob = "COTyp16" Then Eingabe("O", 16, "Typ", "", "")
 
         GrSmARef = (GrSmARef Or CShort(&H21))
 
@@ -285,68 +285,68 @@ COHdt2.SelectedIndexChanged, COHdt4.SelectedIndexChanged, COHdt1.SelectedIndexCh
             ie = COHdt1.SelectedIndex
             ' Str puts a leading space before non-negative numbers, so index 3 is passed as " 3",
             ' not "3".
-            Eingabe("O", 1, "Handelstag", Str(ie))
+            Eingabe("O", 1, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt2" And COHdt2.SelectedIndex <> -1 Then
             ie = COHdt2.SelectedIndex
-            Eingabe("O", 2, "Handelstag", Str(ie))
+            Eingabe("O", 2, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt3" And COHdt3.SelectedIndex <> -1 Then
             ie = COHdt3.SelectedIndex
-            Eingabe("O", 3, "Handelstag", Str(ie))
+            Eingabe("O", 3, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt4" And COHdt4.SelectedIndex <> -1 Then
             ie = COHdt4.SelectedIndex
-            Eingabe("O", 4, "Handelstag", Str(ie))
+            Eingabe("O", 4, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt5" And COHdt5.SelectedIndex <> -1 Then
             ie = COHdt5.SelectedIndex
-            Eingabe("O", 5, "Handelstag", Str(ie))
+            Eingabe("O", 5, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt6" And COHdt6.SelectedIndex <> -1 Then
             ie = COHdt6.SelectedIndex
-            Eingabe("O", 6, "Handelstag", Str(ie))
+            Eingabe("O", 6, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt7" And COHdt7.SelectedIndex <> -1 Then
             ie = COHdt7.SelectedIndex
-            Eingabe("O", 7, "Handelstag", Str(ie))
+            Eingabe("O", 7, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt8" And COHdt8.SelectedIndex <> -1 Then
             ie = COHdt8.SelectedIndex
-            Eingabe("O", 8, "Handelstag", Str(ie))
+            Eingabe("O", 8, "Handelstag", Str(ie), "")
         End If
 
         If cob = "COHdt9" And COHdt9.SelectedIndex <> -1 Then
             ie = COHdt9.SelectedIndex
-            Eingabe("O", 9, "Handelstag", Str(ie))
+            Eingabe("O", 9, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt10" And COHdt10.SelectedIndex <> -1 Then
             ie = COHdt10.SelectedIndex
-            Eingabe("O", 10, "Handelstag", Str(ie))
+            Eingabe("O", 10, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt11" And COHdt11.SelectedIndex <> -1 Then
             ie = COHdt11.SelectedIndex
-            Eingabe("O", 11, "Handelstag", Str(ie))
+            Eingabe("O", 11, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt12" And COHdt12.SelectedIndex <> -1 Then
             ie = COHdt12.SelectedIndex
-            Eingabe("O", 12, "Handelstag", Str(ie))
+            Eingabe("O", 12, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt13" And COHdt13.SelectedIndex <> -1 Then
             ie = COHdt13.SelectedIndex
-            Eingabe("O", 13, "Handelstag", Str(ie))
+            Eingabe("O", 13, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt14" And COHdt14.SelectedIndex <> -1 Then
             ie = COHdt14.SelectedIndex
-            Eingabe("O", 14, "Handelstag", Str(ie))
+            Eingabe("O", 14, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt15" And COHdt15.SelectedIndex <> -1 Then
             ie = COHdt15.SelectedIndex
-            Eingabe("O", 15, "Handelstag", Str(ie))
+            Eingabe("O", 15, "Handelstag", Str(ie), "")
         End If
         If cob = "COHdt16" And COHdt16.SelectedIndex <> -1 Then
             ie = COHdt16.SelectedIndex
-            Eingabe("O", 16, "Handelstag", Str(ie))
+            Eingabe("O", 16, "Handelstag", Str(ie), "")
         End If
         ' Trading-day and price changes set bits 0x20 and 0x02, not 0x01 as in the trade, action
         ' and type handlers.
@@ -366,23 +366,23 @@ COKurs4.KeyDown, COKurs1.KeyDown
         If e.KeyCode = Keys.Enter Then
 
 
-            If cob = "COKurs1" Then Eingabe("O", 1, "Kurs", COKurs1.Text)
-            If cob = "COKurs2" Then Eingabe("O", 2, "Kurs", COKurs2.Text)
-            If cob = "COKurs3" Then Eingabe("O", 3, "Kurs", COKurs3.Text)
-            If cob = "COKurs4" Then Eingabe("O", 4, "Kurs", COKurs4.Text)
-            If cob = "COKurs5" Then Eingabe("O", 5, "Kurs", COKurs5.Text)
-            If cob = "COKurs6" Then Eingabe("O", 6, "Kurs", COKurs6.Text)
-            If cob = "COKurs7" Then Eingabe("O", 7, "Kurs", COKurs7.Text)
-            If cob = "COKurs8" Then Eingabe("O", 8, "Kurs", COKurs8.Text)
+            If cob = "COKurs1" Then Eingabe("O", 1, "Kurs", COKurs1.Text, "")
+            If cob = "COKurs2" Then Eingabe("O", 2, "Kurs", COKurs2.Text, "")
+            If cob = "COKurs3" Then Eingabe("O", 3, "Kurs", COKurs3.Text, "")
+            If cob = "COKurs4" Then Eingabe("O", 4, "Kurs", COKurs4.Text, "")
+            If cob = "COKurs5" Then Eingabe("O", 5, "Kurs", COKurs5.Text, "")
+            If cob = "COKurs6" Then Eingabe("O", 6, "Kurs", COKurs6.Text, "")
+            If cob = "COKurs7" Then Eingabe("O", 7, "Kurs", COKurs7.Text, "")
+            If cob = "COKurs8" Then Eingabe("O", 8, "Kurs", COKurs8.Text, "")
 
-            If cob = "COKurs9" Then Eingabe("O", 9, "Kurs", COKurs9.Text)
-            If cob = "COKurs10" Then Eingabe("O", 10, "Kurs", COKurs10.Text)
-            If cob = "COKurs11" Then Eingabe("O", 11, "Kurs", COKurs11.Text)
-            If cob = "COKurs12" Then Eingabe("O", 12, "Kurs", COKurs12.Text)
-            If cob = "COKurs13" Then Eingabe("O", 13, "Kurs", COKurs13.Text)
-            If cob = "COKurs14" Then Eingabe("O", 14, "Kurs", COKurs14.Text)
-            If cob = "COKurs15" Then Eingabe("O", 15, "Kurs", COKurs15.Text)
-            If cob = "COKurs16" Then Eingabe("O", 16, "Kurs", COKurs16.Text)
+            If cob = "COKurs9" Then Eingabe("O", 9, "Kurs", COKurs9.Text, "")
+            If cob = "COKurs10" Then Eingabe("O", 10, "Kurs", COKurs10.Text, "")
+            If cob = "COKurs11" Then Eingabe("O", 11, "Kurs", COKurs11.Text, "")
+            If cob = "COKurs12" Then Eingabe("O", 12, "Kurs", COKurs12.Text, "")
+            If cob = "COKurs13" Then Eingabe("O", 13, "Kurs", COKurs13.Text, "")
+            If cob = "COKurs14" Then Eingabe("O", 14, "Kurs", COKurs14.Text, "")
+            If cob = "COKurs15" Then Eingabe("O", 15, "Kurs", COKurs15.Text, "")
+            If cob = "COKurs16" Then Eingabe("O", 16, "Kurs", COKurs16.Text, "")
             ' Keeps the Enter key from being passed on to the control after the value has been
             ' recorded.
             e.SuppressKeyPress = True
