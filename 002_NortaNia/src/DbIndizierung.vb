@@ -37,7 +37,7 @@ Module DbIndizierung
       If s2 = "01" Then sb = "EUREX_1"
       '
       Dim pk As String
-      pk = "C:\VDM\BOERSEN\" & sb & "\" & Tgpkt
+      pk = Tp_10 & sb & "\" & Tgpkt
       If Not File.Exists(pk) Then Exit Sub
       Dim fi As New FileInfo(pk)
       Dim fl As Long
@@ -185,7 +185,7 @@ Module DbIndizierung
       ' FBRSE_10 gives "10".
       If EBrsei <> "EUREX_1" Then s2Pa = Mid(EBrsei, 7, 2)
       If s2Pa.Length = 1 Then s2Pa = "0" & s2Pa
-      Dim pkA As String = EFxqi & "\VDM\BOERSEN\" & EBrsei & "\" & XHdti & "_" & s2Pa & "ooo.dat"
+      Dim pkA As String = EFxqi & "\" & Tp_Inst & "\BOERSEN\" & EBrsei & "\" & XHdti & "_" & s2Pa & "ooo.dat"
       If Not File.Exists(pkA) Then IndizierungAktiv = Daxi : Exit Function
       ' FileMode.Open alone opens for read and write, so the file must be writable and not held
       ' by another writer.

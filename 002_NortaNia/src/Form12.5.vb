@@ -432,7 +432,7 @@ Partial Public Class Form12
         Reg(1) = ""
         Reg(2) = ""
         Dim Ordner As String
-        Dim Dtn As String = "C:\VDM\BOERSEN\"
+        Dim Dtn As String = Tp_10
 
         Dim Dn As String = "EUREX_1"
 

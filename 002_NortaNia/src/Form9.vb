@@ -385,7 +385,7 @@ Public Class Form9
                                 bzo = "FBRSE_" & Trim(wkza)
                             End If
                             Dim fiesb As String()
-                            fiesb = IO.Directory.GetFiles("C:\PELLANIA\BOERSEN\" & bzo)
+                            fiesb = IO.Directory.GetFiles(Tp_10 & bzo)
                             Dim fz1 As Integer, fz0 As String
                             fz1 = fiesb.Count - 1
                             fz0 = ""

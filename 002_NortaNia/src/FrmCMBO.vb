@@ -78,8 +78,8 @@ Partial Public Class FrmCMBO
     ''' <summary>
     ''' These are absolute, fixed paths, independent of the working directory or install folder.
     ''' </summary>
-    Dim AdrOrdW As String = "C:\PELLANIA\VDSYST\AdrOrdW.txt"
-    Dim AdrRouting As String = "C:\PELLANIA\VDSYST\pellania_api_rout.ini"
+    Dim AdrOrdW As String = Tp_19 & "AdrOrdW.txt"
+    Dim AdrRouting As String = Tp_19 & "pellania_api_rout.ini"
     Dim OrderRoute As String = "LYNX"
     Dim einbl As Single = 0
     Dim Datenakt As Integer = 0

@@ -145,6 +145,7 @@ Public Class HFStart
         If sea = "F" Then   'Fehler
         Else
             Tp_10 = RegPFxx & Tp_10
+            VLG = Tp_10
             Tp_11 = RegPFxx & Tp_11
             Tp_12 = RegPFxx & Tp_12
             Tp_13 = RegPFxx & Tp_13

@@ -2483,11 +2483,11 @@ F23a:       Call EztaTstaCL()
         UpdI(1) = ""
         k = Len(PSe)
         ' Both roots get a trailing backslash before folder names are appended.
-        If Mid(PSe, k, 1) <> "\" Then
+        If Right(PSe, 1) <> "\" Then
             PSe = PSe & "\"
         End If
         k = Len(PLo)
-        If Mid(PLo, k, 1) <> "\" Then
+        If Right(PLo, 1) <> "\" Then
             PLo = PLo & "\"
         End If
         For Fh = 1 To 10
@@ -2730,11 +2730,11 @@ Fehler04:
         Dim Fh As Integer
         Dim np1(), np2(), Bdts1(), Bdts2() As String
         k = Len(PSe)
-        If Mid(PSe, k, 1) <> "\" Then
+        If Right(PSe, 1) <> "\" Then
             PSe = PSe & "\"
         End If
         k = Len(PLo)
-        If Mid(PLo, k, 1) <> "\" Then
+        If Right(PLo, 1) <> "\" Then
             PLo = PLo & "\"
         End If
         ' Returns "E" if both roots are the same.

@@ -35,7 +35,7 @@ Module KundenspezEinstlngn
         ' get the empty result, and BildCopySpez keeps its previous value.
         If RegistrierungsErgebnis = "n" Or RegKfA = "D" Then GoTo 811 'Nicht registriert o. forcierte Betaversion
         i = Vali("&H" & RegKNr)
-        Dim fNam As String = "C:\PELLANIA\VDSYST\KundenSpezEinstellungen.txt"
+        Dim fNam As String = Tp_19 & "KundenSpezEinstellungen.txt"
         If IO.File.Exists(fNam) Then
             Dim Eintxt As String
             Dim i3 As Integer

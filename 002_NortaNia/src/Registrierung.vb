@@ -580,17 +580,17 @@ Public Class Registrierung
         Return "o"
     End Function
     Private Sub DemoDatUmlad()
-        '            Kopieren der Boersendaten vom CD-Laufwerk in die Verzeichnisse VDM\BOERSEN
+        '            Kopieren der Boersendaten vom CD-Laufwerk in die Verzeichnisse PELLANIA\BOERSEN
         Dim ExP As String = Trim(EFxq)
 
         Dim expla As Integer = Len(ExP)
         If Len(ExP) < 2 Then
-            ExP = "C:\"
+            ExP = "\"
         ElseIf Not Mid(ExP, expla, 1) = Chr(92) Then
             ExP = ExP & Chr(92)
         End If
         Try
-            If System.IO.File.Exists(ExP & "VDM\BOERSEN\EUREX_1\20160304_01ooo.dat") = True Then
+            If System.IO.File.Exists(ExP & "PELLANIA\BOERSEN\EUREX_1\20160304_01ooo.dat") = True Then
                 Exit Sub
             End If
             Dim drv As System.IO.DriveInfo
@@ -620,8 +620,8 @@ Public Class Registrierung
                                     Fi = Mid(Dr, lgt - 17, 18)
                                     Dim Fg As String = Mid(Fi, 10, 2)
                                     Zi = ""
-                                    If Fg = "01" Then Zi = ExP & "VDM\BOERSEN\EUREX_1\" & Fi
-                                    If Fg = "10" Then Zi = ExP & "VDM\BOERSEN\FBRSE_10\" & Fi
+                                    If Fg = "01" Then Zi = ExP & "PELLANIA\BOERSEN\EUREX_1\" & Fi
+                                    If Fg = "10" Then Zi = ExP & "PELLANIA\BOERSEN\FBRSE_10\" & Fi
                                     If Len(Zi) > 10 Then
                                         If Not System.IO.File.Exists(Zi) Then
                                             disp0 += 1
