@@ -2634,7 +2634,7 @@ F23a:       Call EztaTstaCL()
             For ichx = 0 To numfl - 1
                 sfn = direkt(ichx)
                 dtats = Right(sfn, 19)
-                If Mid(dtats, 1, 1) = "\" Then
+                If Mid(dtats, 1, 1) = "\" Or Mid(dtats, 1, 1) = "/" Then   ' Mono lists files with "/"
                     dtats = Mid(dtats, 2, 18)
                     'Selection Handelsplatz
                     If Len(dtats) = 18 AndAlso Mid(Right(sfn, 10), 1, 3) = Brse Then
