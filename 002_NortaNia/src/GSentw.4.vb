@@ -109,7 +109,7 @@ Partial Public Class GSentw
         BCcw = BufferedGraphicsManager.Current
         MBfw = BCcw.Allocate(GrFld.CreateGraphics(), GrFld.ClientRectangle)
     End Sub
-    Private Sub GrAutorefresh_Tick(sender As Object, e As System.EventArgs)
+    Private Sub GrAutorefresh_Tick(sender As Object, e As System.EventArgs) Handles GrAutorefresh.Tick
         If Glvar.Grakti <> "a" Then
             ' With EkOa "e" the tick only sets GP4Fkai and does no refresh.
             If Glvar.EkOa = "e" Then
@@ -337,7 +337,7 @@ Partial Public Class GSentw
 
     '##################################################################################################
     '############ Zahlendarst gleiche Folge im Paneele 17 aus TPs und Stammb ##########################
-    Private Sub GP2BPIVD_Click(sender As Object, e As EventArgs)
+    Private Sub GP2BPIVD_Click(sender As Object, e As EventArgs) Handles GP2BPIVD.Click
         ' Clicks are ignored while GP2FlPIVDM is "a". This method sets it but never clears it.
         If Glvar.GP2FlPIVDM = "a" Then
             Exit Sub
@@ -355,12 +355,12 @@ Partial Public Class GSentw
         GSeMf1.Start()
     End Sub
 
-    Private Sub GP2BPIVD_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP2BPIVD_MouseEnter(sender As Object, e As EventArgs) Handles GP2BPIVD.MouseEnter
         If Glvar.GP2FlPIVDM = "i" Then GP2BPIVD.Image = My.Forms.HFStart.GSeGhR
         FormToolTipGSentw.TTa(GSeP2.Location + GP2BPIVD.Location, 55)
     End Sub
 
-    Private Sub GP2BPIVD_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP2BPIVD_MouseLeave(sender As Object, e As EventArgs) Handles GP2BPIVD.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub

@@ -189,7 +189,7 @@ einega:
 
 #Region "Strat"
 
-    Private Sub GP9BArb_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BArb_Click(sender As Object, e As EventArgs) Handles GP9BArb.Click
         ' Turning GP9BFlArb on clears GP9BFlVtf and redraws. Turning it off reinitialises the form
         ' through GSentwinit instead.
         If Glvar.GP9BFlArb = "i" Then Glvar.GP9BFlArb = "a" Else Glvar.GP9BFlArb = "i"
@@ -201,15 +201,15 @@ einega:
             GSentwinit("i")
         End If
     End Sub
-    Private Sub GP9BArb_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BArb_MouseEnter(sender As Object, e As EventArgs) Handles GP9BArb.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BArb.Location, 62)
         If Glvar.GP9BFlArb = "i" Then GP9BArb.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BArb_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BArb_MouseLeave(sender As Object, e As EventArgs) Handles GP9BArb.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9BAS_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BAS_Click(sender As Object, e As EventArgs) Handles GP9BAS.Click
         ' GP9BFlAS can be toggled only while GP9BFlArb is not "i".
         If Glvar.GP9BFlArb <> "i" Then
             If Glvar.GP9BFlAS = "i" Then Glvar.GP9BFlAS = "a" Else Glvar.GP9BFlAS = "i"
@@ -217,11 +217,11 @@ einega:
             GSentwS.GrSerber("i")
         End If
     End Sub
-    Private Sub GP9BAS_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BAS_MouseEnter(sender As Object, e As EventArgs) Handles GP9BAS.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BAS.Location, 66)
         If Glvar.GP9BFlArb <> "i" Then If Glvar.GP9BFlAS = "i" Then GP9BAS.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BAS_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BAS_MouseLeave(sender As Object, e As EventArgs) Handles GP9BAS.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -236,7 +236,7 @@ einega:
     ''' mode off. While inactive, a left click turns it on with V. Any other button turns it on with
     ''' T and resets the T values.
     ''' </summary>
-    Private Sub GP9BVtf_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub GP9BVtf_MouseDown(sender As Object, e As MouseEventArgs) Handles GP9BVtf.MouseDown
         Glvar.GP9BFlWb = "i"
         If Glvar.GP9BFlVtf = "a" AndAlso e.Button = Windows.Forms.MouseButtons.Right Then
             If Glvar.GP9FlVT = "V" Then Glvar.GP9FlVT = "T" Else Glvar.GP9FlVT = "V"
@@ -257,11 +257,11 @@ einega:
         GSeagb()
         GSentwS.GrSerber("a")
     End Sub
-    Private Sub GP9BVtf_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BVtf_MouseEnter(sender As Object, e As EventArgs) Handles GP9BVtf.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BVtf.Location, 71)
         If Glvar.GP9BFlVtf = "i" Then GP9BVtf.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BVtf_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BVtf_MouseLeave(sender As Object, e As EventArgs) Handles GP9BVtf.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -272,7 +272,7 @@ einega:
     ''' Both snapshot buttons are blocked while either of their flags is "a". Both paths set their
     ''' flag, start GSeMf1 and OR 17 into GrSmARef.
     ''' </summary>
-    Private Sub GP9BSnl_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BSnl_Click(sender As Object, e As EventArgs) Handles GP9BSnl.Click
         Dim name As String = sender.name.ToString
         If Glvar.GP9BFlSnl = "a" Or Glvar.GP9BFlSns = "a" Then
             Exit Sub
@@ -300,21 +300,21 @@ einega:
             GSeMf1.Start() : Glvar.GrSmARef = Glvar.GrSmARef Or 17 << 0
         End If
     End Sub
-    Private Sub GP9BSnl_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BSnl_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSnl.MouseEnter
         Dim name As String = sender.name.ToString
         If name = "GP9BSnl" Then FormToolTipGSentw.TTa(GSeP9.Location + GP9BSnl.Location, 72)
         If name = "GP9BSns" Then FormToolTipGSentw.TTa(GSeP9.Location + GP9BSns.Location, 69)
         If name = "GP9BSnl" And Glvar.GP9BFlSnl = "i" Then GP9BSnl.Image = HFStart.GSeGhR : Exit Sub
         If name = "GP9BSns" And Glvar.GP9BFlSns = "i" Then GP9BSns.Image = HFStart.GSeGhR : Exit Sub
     End Sub
-    Private Sub GP9BSnl_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BSnl_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSnl.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 #End Region
 
 #Region "A.w.Zu.fst"
-    Private Sub GP9BAW_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BAW_Click(sender As Object, e As EventArgs) Handles GP9BAW.Click
         ' Two guards show a message and return before the flag is set or BtVerlf is shown.
         If Glvar.ESeSe = "a" Then
             Glvar.Msgbtxt = Txta.TAw_10f
@@ -332,11 +332,11 @@ einega:
 
         BtVerlf.Show()
     End Sub
-    Private Sub GP9BAW_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BAW_MouseEnter(sender As Object, e As EventArgs) Handles GP9BAW.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BAW.Location, 82)
         If Glvar.GP9FlAw = "i" Then GP9BAW.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BAW_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BAW_MouseLeave(sender As Object, e As EventArgs) Handles GP9BAW.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -346,7 +346,7 @@ einega:
     ''' <summary>
     ''' Step clicks pass only while GrSmARef is zero or less. An accepted step ORs 17 into GrSmARef.
     ''' </summary>
-    Private Sub GP9Stdn_Click(sender As Object, e As EventArgs)
+    Private Sub GP9Stdn_Click(sender As Object, e As EventArgs) Handles GP9Stdn.Click
         If Glvar.GrSmARef <= 0 Then
             Dim name As String = sender.name.ToString
             If name = "GP9Stup" Then Eingb.Eingabe("K", 0, "Stepg", "Stepup_Click", "")
@@ -363,16 +363,16 @@ einega:
             Glvar.GrSmARef = Glvar.GrSmARef Or 17 << 0
         End If
     End Sub
-    Private Sub GP9Stdn_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9Stdn_MouseEnter(sender As Object, e As EventArgs) Handles GP9Stdn.MouseEnter
         Dim name As String = sender.name.ToString
         If name = "GP9Stup" Then GP9Stup.Image = HFStart.up1bR : FormToolTipGSentw.TTa(GSeP9.Location + GP9Stup.Location, 89)
         If name = "GP9Stdn" Then GP9Stdn.Image = HFStart.down1bR : FormToolTipGSentw.TTa(GSeP9.Location + GP9Stdn.Location, 90)
     End Sub
-    Private Sub GP9Stdn_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9Stdn_MouseLeave(sender As Object, e As EventArgs) Handles GP9Stdn.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9LStepr_Click(sender As Object, e As EventArgs)
+    Private Sub GP9LStepr_Click(sender As Object, e As EventArgs) Handles GP9LStepr.Click
         ' A zero Estepdifferenz sends the reset as Syn_Click, otherwise as Stepr_Click. Both then
         ' call GrnznaStA.
         If Glvar.Estepdifferenz = 0 Then
@@ -383,31 +383,31 @@ einega:
             GrnznaStA()
         End If
     End Sub
-    Private Sub GP9LStepr_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9LStepr_MouseEnter(sender As Object, e As EventArgs) Handles GP9LStepr.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9LStepr.Location, 88)
         GP9LStepr.Text = "reset"
         GP9LStepr.ForeColor = Glvar.Vfbr
     End Sub
-    Private Sub GP9LStepr_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9LStepr_MouseLeave(sender As Object, e As EventArgs) Handles GP9LStepr.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9Stwg_Click(sender As Object, e As EventArgs)
+    Private Sub GP9Stwg_Click(sender As Object, e As EventArgs) Handles GP9Stwg.Click
         Eingb.Eingabe("K", 0, "Stepg", "Syn_Click", "")
         GrnznaStA()
     End Sub
-    Private Sub GP9Stwg_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9Stwg_MouseEnter(sender As Object, e As EventArgs) Handles GP9Stwg.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9Stwg.Location, 87)
         GP9Stwg.BackColor = Glvar.Bgw
     End Sub
-    Private Sub GP9Stwg_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9Stwg_MouseLeave(sender As Object, e As EventArgs) Handles GP9Stwg.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 #End Region
 
 #Region "manuelle Dateneingabe"
-    Private Sub GP9Hiup_Click(sender As Object, e As EventArgs)
+    Private Sub GP9Hiup_Click(sender As Object, e As EventArgs) Handles GP9Hiup.Click
         Dim name As String = sender.name.ToString
         ' For any sender other than the two history buttons, updn stays empty and is passed on as
         ' such.

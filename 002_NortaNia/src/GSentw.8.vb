@@ -1,7 +1,7 @@
 Partial Public Class GSentw
     Inherits System.Windows.Forms.Form
 
-    Private Sub GP9Hiup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9Hiup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseEnter
         ' Up and down share this handler and are told apart by control name.
         Dim GP9labt As String = sender.name.ToString
 
@@ -15,12 +15,12 @@ Partial Public Class GSentw
         End If
     End Sub
 
-    Private Sub GP9Hiup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9Hiup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9LHi_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GP9LHi_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GP9LHi.MouseDown
         'legt Button für Statistik fest
         Dim MausBtn As String = ""
 
@@ -38,17 +38,17 @@ Partial Public Class GSentw
         GSeagb()
     End Sub
 
-    Private Sub GP9LHi_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LHi_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LHi.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9LHi.Location, 98)       '"Auf diesem Drittel ist das Depot durchschnittl. Investiert")
         GP9LHi.Text = Glvar.GP9MDHi
     End Sub
 
-    Private Sub GP9LHi_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LHi_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LHi.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9BVtg_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BVtg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BVtg.Click
         If Glvar.GP9FlVtg = "i" Then
             Glvar.GP9FlVtg = "a"
         Else
@@ -74,23 +74,23 @@ Partial Public Class GSentw
         GSeagb()
     End Sub
 
-    Private Sub GP9BVtg_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BVtg_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BVtg.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BVtg.Location, 92)     '"pro Anteil einen Euro im Vorjahr übertragen")
         If Glvar.GP9FlVtg = "i" Then
             GP9BVtg.Image = HFStart.GSeGhR
         End If
     End Sub
 
-    Private Sub GP9BVtg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BVtg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BVtg.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9LVtg_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LVtg_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LVtg.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9LVtg.Location, 93)     '"bereits aufgebraucht")
     End Sub
 
-    Private Sub GP9LVtg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LVtg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LVtg.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
     End Sub
 
@@ -157,7 +157,7 @@ Partial Public Class GSentw
         FormToolTipGSentw.FormToolTipCl()
     End Sub
 
-    Private Sub GP9BDAe_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDAe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDAe.Click
         If Glvar.GP9FlDAe = "i" Then
             Glvar.GP9FlDAe = "a"
         Else
@@ -172,19 +172,19 @@ Partial Public Class GSentw
         End If
     End Sub
 
-    Private Sub GP9BDAe_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDAe_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDAe.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BDAe.Location, 91)      '"Anzeige FSIB-Parameter")
         If Glvar.GP9FlDAe = "i" Then
             GP9BDAe.Image = HFStart.GSeGhR
         End If
     End Sub
 
-    Private Sub GP9BDAe_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDAe_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDAe.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9BDh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDh.Click
         ' While GP4Fkai is "i" the high-water mark stays off, and the chart is not redrawn.
         If Glvar.GP4Fkai = "i" Then
             Glvar.GP9FlDh = "i"
@@ -199,7 +199,7 @@ Partial Public Class GSentw
         GSeagb()
     End Sub
 
-    Private Sub GP9BDh_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDh_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDh.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BDh.Location, 94)    '"Depothöchststand")
         If Not Glvar.GP4Fkai = "i" Then
             If Not Glvar.GP9FlDh = "a" Then
@@ -208,12 +208,12 @@ Partial Public Class GSentw
         End If
     End Sub
 
-    Private Sub GP9BDh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDh.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9LDh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LDh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LDh.Click
         Glvar.GDhUdE = 0
         Glvar.GDhDat = 0
         Glvar.GDhDfk = 0
@@ -224,7 +224,7 @@ Partial Public Class GSentw
         GSeagb()
     End Sub
 
-    Private Sub GP9LDh_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LDh_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LDh.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + GP9LDh.Location, 95)    '"Depothöchststand")
         If Not Glvar.GDhDfkt <= -1 Then
             GP9LDh.Text = "reset"
@@ -237,7 +237,7 @@ Partial Public Class GSentw
         End If
     End Sub
 
-    Private Sub GP9LDh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9LDh_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9LDh.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -365,14 +365,14 @@ Partial Public Class GSentw
         Glvar.stsv = 0
     End Sub
 
-    Private Sub GP9BCopy_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BCopy_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BCopy.MouseEnter
         If Glvar.GP9FlCopy = "i" Then
             GP9BCopy.Image = HFStart.GSeGhR
         End If
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BCopy.Location, 84)     '"Copy Bild")
     End Sub
 
-    Private Sub GP9BCopy_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BCopy_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BCopy.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -472,7 +472,7 @@ RstRbnH:
 
     End Sub
 
-    Private Sub GP9BDld_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDld_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDld.Click
         Dim av As String
         Glvar.EstepPaz = 0
         Glvar.GP9FlDld = "a"
@@ -501,19 +501,19 @@ RstRbnH:
         StepMsg.StepMsgT()
     End Sub
 
-    Private Sub GP9BDld_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDld_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDld.MouseEnter
         If Glvar.GP9FlDld = "i" Then
             GP9BDld.Image = HFStart.GSeGhR
         End If
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BDld.Location, 86)   '"neue STrategie laden")
     End Sub
 
-    Private Sub GP9BDld_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BDld_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BDld.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
 
-    Private Sub GP9BStIm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BStIm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BStIm.Click
 
         Dim saveasDialog1 As New SaveFileDialog()
         saveasDialog1.Filter =
@@ -566,14 +566,14 @@ RstRbnH:
         GSeagb()
     End Sub
 
-    Private Sub GP9BStIm_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BStIm_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BStIm.MouseEnter
         If Glvar.GP9FlStIm = "i" Then
             GP9BStIm.Image = HFStart.GSeGhR
         End If
         FormToolTipGSentw.TTa(GSeP9.Location + GP9BStIm.Location, 83)    '"Stand Image speichern")
     End Sub
 
-    Private Sub GP9BStIm_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GP9BStIm_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BStIm.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub

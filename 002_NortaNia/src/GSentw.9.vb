@@ -77,49 +77,49 @@ Partial Public Class GSentw
         If Z < 0 Then Z = 0
         GP9S1t(Z)
     End Sub
-    Private Sub GP9BSM_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BSM_Click(sender As Object, e As EventArgs) Handles GP9BSM.Click
         ' Any value other than "i" toggles to "i".
         If Glvar.GP9FlSM = "i" Then Glvar.GP9FlSM = "a" Else Glvar.GP9FlSM = "i"
         GSentwS.GrSerber(Glvar.GP4Skeai)
         GSeagb()
     End Sub
-    Private Sub GP9BSM_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BSM_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSM.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + New Size(GP9BSM.Location), 61)
         If Glvar.GP9FlSM = "i" Then GP9BSM.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BSM_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BSM_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSM.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9BSml_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BSml_Click(sender As Object, e As EventArgs) Handles GP9BSml.Click
         If Glvar.ESeSe = "a" Then Exit Sub
         If Glvar.GP9FlSml = "i" Then Glvar.GP9FlSml = "a" Else Glvar.GP9FlSml = "i"
         GSentwS.GrSerber(Glvar.GP4Skeai)
         GSeagb()
     End Sub
-    Private Sub GP9BSml_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BSml_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSml.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + New Size(GP9BSml.Location), 63)
         If Glvar.GP9FlSml = "a" Then Exit Sub
         GP9BSml.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BSml_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BSml_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSml.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9BSmsm_Click(sender As Object, e As EventArgs)
+    Private Sub GP9BSmsm_Click(sender As Object, e As EventArgs) Handles GP9BSmsm.Click
         ' Smsm can only be toggled while Sml is active.
         If Glvar.GP9FlSml = "i" Then Exit Sub
         If Glvar.GP9FlSmsm = "i" Then Glvar.GP9FlSmsm = "a" Else Glvar.GP9FlSmsm = "i"
         GSentwS.GrSerber(Glvar.GP4Skeai)
         GSeagb()
     End Sub
-    Private Sub GP9BSmsm_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BSmsm_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSmsm.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + New Size(GP9BSmsm.Location), 85)
         If Glvar.GP9FlSml = "i" Then Exit Sub
         If Glvar.GP9FlSmsm = "a" And Glvar.GP9FlSml = "a" Then Exit Sub
         GP9BSmsm.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BSmsm_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BSmsm_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSmsm.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -140,7 +140,7 @@ Partial Public Class GSentw
         If rgs.Link1 = "" Then Exit Sub
         System.Diagnostics.Process.Start(rgs.Link1)
     End Sub
-    Private Sub GP9BAPI_Click(sender As Object, e As MouseEventArgs)
+    Private Sub GP9BAPI_Click(sender As Object, e As MouseEventArgs) Handles GP9BAPI.Click
         GrRTgrzn.Stop()
         If e.Button = MouseButtons.Left Then Glvar.ZtAPIFlag = "i" Else Glvar.ZtAPIFlag = "a"
         If Glvar.Updvbi And Glvar.APIpermanent > 0 Then
@@ -166,7 +166,7 @@ Partial Public Class GSentw
         GSeagb()
         If Glvar.Updvbi Then GSentwG.GeGraus()
     End Sub
-    Private Sub GrRTgrzn_Tick(sender As Object, e As EventArgs)
+    Private Sub GrRTgrzn_Tick(sender As Object, e As EventArgs) Handles GrRTgrzn.Tick
         If Not Glvar.Updvbi Then GoTo A1
         GrRTgrzn.Stop()
         ' While EXAPIVdG is "i", polling keeps running without calling Eingabe.
@@ -185,7 +185,7 @@ A1:     If Glvar.GP9FlAPI = "a" Then Exit Sub
         Eingb.Eingabe("K", 0, "API", "GRAFIKEINGABE", "")
         Glvar.GrRTz = 0 : GrRTgrzn.Start()
     End Sub
-    Private Sub GP9BAPI_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub GP9BAPI_DoubleClick(sender As Object, e As EventArgs) Handles GP9BAPI.DoubleClick
         If Glvar.Updvbi Then GoTo A1
         Glvar.ZtAPIFlag = "i" : Glvar.GrRTz = 0
         Glvar.GP9FlAPI = "i"
@@ -198,16 +198,16 @@ C1:     GSeMf1.Stop() : Glvar.GP9FlAPI = "p" : GSeagb() : GrRTgrzn.Interval = 30
 A1:     If Eingb.Eingabe("K", 0, "API", "GRAFIKEINGABE", "") = "FEHLER" Then Exit Sub
         Glvar.APIpermanent = 1 : GSeagb() : GrRTgrzn.Interval = 3000 : GrRTgrzn.Start()
     End Sub
-    Private Sub GP9BAPI_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BAPI_MouseEnter(sender As Object, e As EventArgs) Handles GP9BAPI.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + New Size(GP9BAPI.Location), 65)
         If Glvar.APIpermanent > 0 Then Exit Sub
         If Glvar.GP9FlAPI = "i" Then GP9BAPI.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BAPI_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BAPI_MouseLeave(sender As Object, e As EventArgs) Handles GP9BAPI.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9BMov_Click(sender As Object, e As MouseEventArgs)
+    Private Sub GP9BMov_Click(sender As Object, e As MouseEventArgs) Handles GP9BMov.Click
         ' With the right button, each step is also written out by ProjAufPlatte.
         If e.Button = MouseButtons.Right Then Glvar.GP9FlMovA = "a" Else Glvar.GP9FlMovA = "i"
         If Glvar.GP9FlMov = "i" Then
@@ -223,15 +223,15 @@ A1:     If Eingb.Eingabe("K", 0, "API", "GRAFIKEINGABE", "") = "FEHLER" Then Exi
         End If
         GSeagb()
     End Sub
-    Private Sub GP9BMov_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GP9BMov_MouseEnter(sender As Object, e As EventArgs) Handles GP9BMov.MouseEnter
         FormToolTipGSentw.TTa(GSeP9.Location + New Size(GP9BMov.Location), 68)
         If Glvar.GP9FlMov = "i" Then GP9BMov.Image = HFStart.GSeGhR
     End Sub
-    Private Sub GP9BMov_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GP9BMov_MouseLeave(sender As Object, e As EventArgs) Handles GP9BMov.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
-    Private Sub GP9TMov_Tick(sender As Object, e As EventArgs)
+    Private Sub GP9TMov_Tick(sender As Object, e As EventArgs) Handles GP9TMov.Tick
         Glvar.GP9Rz -= 1
         ' The counter is clamped so the scroll position never goes below 0.
         If Glvar.GP9Rz < 0 Then Glvar.GP9Rz = 0
