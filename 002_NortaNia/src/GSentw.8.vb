@@ -266,7 +266,7 @@ Partial Public Class GSentw
         GSeagb()
     End Sub
 
-    Private Sub GP9BCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Info.Click
+    Private Sub GP9BCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9BCopy.Click, GP9Info.Click
 
         Dim GP9labt As String = sender.name.ToString
 
