@@ -1,0 +1,38 @@
+Imports System.IO
+Imports NortaNia
+Imports Xunit
+
+' The program keeps its state in modules and default form instances: tests run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Brings the program into the state its start leaves (HFStart_Load): the root \PELLANIA (on Linux
+''' /PELLANIA, as the program's drive is ""), its folders and the demo day files. Modal notices
+''' (StepMsg) are suppressed as the program does while one is open (FrmMBn = "a").
+''' </summary>
+Public Module Programm
+    Public ReadOnly Wurzel As String = Path.Combine(Path.GetPathRoot(Directory.GetCurrentDirectory()), Glvar.Tp_Inst)
+
+    Public Sub Neu()
+        If Directory.Exists(Wurzel) Then Directory.Delete(Wurzel, True)
+    End Sub
+
+    ''' <summary>Starts the main window as the program does and leaves it open.</summary>
+    Public Function Starte() As HFStart
+        Glvar.FrmMBn = "a"
+        Dim f As HFStart = NortaNia.My.MyProject.Forms.HFStart
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>The root as the program's start leaves it, with the demo day files.</summary>
+    Public Sub MitDemodaten()
+        If Not Directory.Exists(Path.Combine(Wurzel, "VDSYST")) Then Starte()
+        Dim q As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Demo", "BOERSEN", "EUREX_1")
+        For Each d As String In Directory.GetFiles(q)
+            File.Copy(d, Path.Combine(Wurzel, "BOERSEN", "EUREX_1", Path.GetFileName(d)), True)
+        Next
+        Glvar.FrmMBn = "a"
+    End Sub
+End Module
