@@ -6,6 +6,7 @@
 Imports System.IO
 Imports System.Net
 Imports System.Text
+Imports System.Text.RegularExpressions
 
 Module VendorServer
     Dim H As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", ".."))
@@ -32,6 +33,9 @@ Module VendorServer
         Do While U.Contains("//") : U = U.Replace("//", "/") : Loop          ' VT_Dir & "/EUREX_1/..."
         Dim N As String = Path.GetFileName(U), T As String = Nothing, Bt As Byte() = Nothing
         Dim F As String = If(U.StartsWith("/PELLANIA/BOERSEN/"), B & U.Substring(17), W & U)
+        If U Like "/PELLANIA/BOERSEN/FBRSE_*" AndAlso Not Directory.Exists(Path.GetDirectoryName(F)) Then   ' a segment without a folder (Form12 list 2 "Demo-Daten", 3..10) gets the EUREX_1 demo set
+            F = Regex.Replace(Regex.Replace(F, "FBRSE_\d+", "EUREX_1"), "_\d\dooo\.dat$", "_01ooo.dat")
+        End If
         Dim D As String = Path.GetDirectoryName(F)
         Select Case True
             Case N = "vdmnr.php" : T = Q("knx") & ""                        ' contact only, answer unread
