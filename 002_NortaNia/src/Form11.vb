@@ -9,7 +9,7 @@ Public Class Form11
     Private Sub Form11_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Zllbl.Text = AnzOTs
         Me.Text = AnzOTs & "  " & Me.Text
-        VdmInfo = "a"
+        PellaniaInfo = "a"
         Me.Left = XHFStart
         Me.Top = YHFStart
         InfoLabel.BackColor = Bgc
@@ -187,11 +187,11 @@ Public Class Form11
 
     Private Sub Download10_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This covers closes that do not go through the close label.
-        VdmInfo = "n"
+        PellaniaInfo = "n"
     End Sub
 
     Private Sub LDlClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDlClose.Click
-        VdmInfo = "n"
+        PellaniaInfo = "n"
         Me.Close()
     End Sub
 
