@@ -14,6 +14,7 @@ Public Class Form11
         Me.Top = YHFStart
         InfoLabel.BackColor = Bgc
         Me.Refresh()
+        If Not System.IO.File.Exists(Tp_20) Then Form12.SWDld1(TV_15S, Tp_20)     'Erststart: noch nicht geholt
         fs = New System.IO.FileStream(Tp_20, System.IO.FileMode.Open)
         sw = New System.IO.StreamReader(fs)
         Do While sw.Peek <> -1

@@ -412,13 +412,19 @@ Public Class HFStart
                 End If
             Case "Help"
                 If Helpaktiv = "n" Then
-                    Process.Start("http://service.example/PELLANIA/HELP/lokstrt.html")
+                    Try
+                        Process.Start("http://service.example/PELLANIA/HELP/lokstrt.html")
+                    Catch ex As Exception       'kein Browser
+                    End Try
 
                     HelpEnt = "H"
                 End If
             Case "Rallenex - Site"
                 If Vdmsite = "n" Then
-                    Process.Start("http://www.vendor.example/")
+                    Try
+                        Process.Start("http://www.vendor.example/")
+                    Catch ex As Exception       'kein Browser
+                    End Try
                 End If
             Case "Info"
                 If PellaniaInfo = "n" Then
