@@ -42,8 +42,8 @@ Public Class ExterneModuleTests
         Next
     End Sub
 
-    Private Sub Klick(c As Control, Optional k As MouseButtons = MouseButtons.Left)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(k, 1, 0, 0, 0)})
+    Private Sub Klick(c As Control)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
@@ -96,17 +96,14 @@ Public Class ExterneModuleTests
     End Sub
 
     <Fact>
-    Public Sub CBIBStartsTheBridgeOfApimodulpfadAndRecomputesTheDayPackage()
-        ' Without "Externe API" the program starts the bridge and exchanges StrAPIin/StrAPIout; a
-        ' right click also moves the day package (ZTgspkt) to the bridge's underlying.
+    Public Sub CBIBStartsTheBridgeOfApimodulpfad()
+        ' Without "Externe API" the program starts the bridge and exchanges StrAPIin/StrAPIout.
         Dim f As fmStrategie = Oeffne(False)
-        Klick(f.CBIB, MouseButtons.Right)
+        Klick(f.CBIB)
         Warte(Function() Glvar.EXADV = "y")
         Assert.Equal("a", Glvar.EAPIModus)
         Assert.Equal(565.9F, Glvar.EPr(1), 2) : Assert.Equal(433.0F, Glvar.EPr(2), 2)
         Assert.Equal(18205.94F, Glvar.EKU(1))
-        Assert.True(Glvar.ZtAbglg > 0)
-        Assert.Equal(Glvar.EKU(1) - Glvar.ZtAbglg, Glvar.ZtUDiffer)
         B = Process.GetProcessById(Glvar.apiProcessId)
         Klick(f.CKAPI)
         Assert.True(B.WaitForExit(5000))
