@@ -27,6 +27,33 @@ Partial Public Class FrmCMBO
         AnzUD.Value = AErgG.Anzg
         CBAusg("a"c)
     End Sub
+
+    ''' <summary>
+    ''' A press on the spinner (its arrows change Value first) takes the count as Enter does in
+    ''' AnzUD_KeyDown.
+    ''' </summary>
+    Private Sub AnzUD_MouseDown(sender As Object, e As MouseEventArgs) Handles AnzUD.MouseDown
+        AErgG.Anzg = KAEs()
+        AnzUDFu(AErgG)
+        FrgbUebtrgn(AErgG)
+        CBPt.Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' Ask, bid or mid of row 1 into the limit: the trackbar goes to 100, 0 or 50.
+    ''' </summary>
+    Private Sub LAskZl1_Click(sender As Object, e As EventArgs) Handles LAskZl1.Click, LBidZl1.Click, LBAZl1.Click
+        If sender Is LAskZl1 Then TrBr.Value = 100 Else If sender Is LBidZl1 Then TrBr.Value = 0 Else TrBr.Value = 50
+    End Sub
+
+    ''' <summary>
+    ''' Fine adjustment: the limit lies TrBr.Value % of the way from bid to ask.
+    ''' </summary>
+    Private Sub TrBr_ValueChanged(sender As Object, e As EventArgs) Handles TrBr.ValueChanged
+        CMBLimP = TrBr.Value : AErgG.CMBLimP = CMBLimP
+        FrgbUebtrgn(AErgG)
+        CBPt.Refresh()
+    End Sub
     
 
     ''' <summary>
