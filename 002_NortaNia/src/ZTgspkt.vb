@@ -106,18 +106,19 @@ Module ZTgspkt
     End Sub
 
     ''' <summary>
-    ''' Writes today's time file for segment n from the newest day file, if that day is before
+    ''' Writes the time file of today (RegaDatum) for segment n from the newest day file, if that day is before
     ''' today, is no time file itself and loads for the market in use (so it passed CopySchutz).
     ''' </summary>
     Private Sub TgpDatei(ByVal n As Integer)
         Try
-            Dim Q As String = TgpNst(Tp_10 & EBrse), Hd As Integer = Vali("&H" & Format(Today, "yyyyMMdd"))
+            Dim Q As String = TgpNst(Tp_10 & EBrse), Hd As Integer = RegaDatum
             If Q = "" Then Exit Sub
             Dim Qd As Integer = Vali("&H" & Mid(Right(Q, 18), 1, 8))
             Dim Tx As String = IO.File.ReadAllText(Q), p As Integer = InStrRev(Tx, vbCrLf)
             If Qd >= Hd Or p = 0 Or InStr(Tx, ";*Z;") > 0 Then Exit Sub
             If GesMrktLadS(EFxq, EBrse, Hex(Qd), EISIN, RegKfA).Erg <> "Data" Then Exit Sub
             Dim Z As String = Tp_10 & EBrse & "\" & Hex(Hd) & Mid(Right(Q, 18), 9)
+            Tx = Replace(Tx, "*V;" & Hex(Qd), "*V;" & Hex(Hd), 1, 1)
             IO.File.WriteAllText(Z, Left(Tx, p + 1) & ";*Z;" & Hex(Qd) & ";" & vbCrLf & Mid(Tx, p + 2))
             ZtPaketH(n) = Z
         Catch
