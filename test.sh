@@ -13,7 +13,31 @@ mono stubs/VendorServer/bin/Debug/net48/VendorServer.exe &
 server=$!
 trap 'kill $server 2>/dev/null || true' EXIT
 failed=0
+out=$(mktemp)
+# The program keeps its state in modules and default form instances: each test class runs in a
+# process of its own.
 for dll in */tests/bin/Debug/net48/*.Tests.dll; do
-    mono "$runner" "$dll" -noshadow || failed=1
+    ns=$(basename "$dll" .Tests.dll)Tests
+    for c in $(grep -ho "^Public Class [A-Za-z0-9_]*Tests" "${dll%%/bin/*}"/*.vb | awk '{print $3}'); do
+        log=$(mktemp)
+        mono "$runner" "$dll" -noshadow -class "$ns.$c" > "$log" 2>&1 &
+        pid=$!
+        # Mono may hang unloading the test domain after the summary (a timer thread): the
+        # runner's own summary line decides, and a runner still there 20 s after it is ended.
+        for i in $(seq 1 1200); do
+            kill -0 $pid 2>/dev/null || break
+            if grep -q "Total:" "$log"; then
+                for j in $(seq 1 20); do kill -0 $pid 2>/dev/null || break; sleep 1; done
+                kill $pid 2>/dev/null || true; break
+            fi
+            sleep 1
+        done
+        wait $pid || true
+        cat "$log" | tee -a "$out"
+        grep -q "Total: [0-9]*, Errors: 0, Failed: 0" "$log" || failed=1
+        rm -f "$log"
+    done
 done
+awk -F'[:,] *' '/Total:/ {t += $2; f += $4 + $6} END {print t - f " passed, " f " failed"}' "$out"
+rm -f "$out"
 exit $failed
