@@ -83,9 +83,9 @@ Public Class BtVerlfTests
 
     <Fact>
     Public Sub DaysMissingFromTheStoreTakeTheNoDataPath()
-        ' Bought 11.03., expiring 15.03.: the store begins on 18.03., so each day loads as "No Data"
+        ' Bought 26.02., expiring 01.03.: the store begins on 07.03., so each day loads as "No Data"
         ' (day code 4), nothing is replayed and no Auswertung file is written; the window stays open.
-        Dim Bt As BtVerlf = Oeffne("20240311", "20240315")
+        Dim Bt As BtVerlf = Oeffne("20240226", "20240301")
         Assert.Equal(New Byte() {4, 4, 4, 4, 4}, Glvar.XH0)
         Assert.False(File.Exists(Auswertung))
         Assert.True(Bt.Visible)
