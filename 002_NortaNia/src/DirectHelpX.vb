@@ -9,7 +9,7 @@ Module DirectHelpX
         ' Outside 1..6 nothing opens.
         If Glvar.F9ESprI < 1 Or Glvar.F9ESprI > 6 Then Return    ' Sprachpruefung Ok
         If Glvar.F9ESprI = 1 Then                                  ' Deutsch
-            System.Diagnostics.Process.Start(Sp_Dtx & pelte)
+            Try : System.Diagnostics.Process.Start(Sp_Dtx & pelte) : Catch ex As Exception : End Try      'kein Browser
         Else
             ' translated 
             Dim m As Integer = InStr(pelte, "#")                 ' Trennzeichen fuer Hash anmerkung !!
@@ -17,7 +17,7 @@ Module DirectHelpX
             If m > 0 Then pelte = Mid(pelte, 1, m - 1)           ' Teil bis hash
             ' Index is F9ESprI itself: 2..6 select en, es, pt, fr, it; entry 0 only pads.
             Dim Sp_Sele As String = Split(Sp_Sel, ",")(Glvar.F9ESprI)  ' aktuelle Sprache auswaehlen
-            System.Diagnostics.Process.Start(Sp_GrA & pelte & Sp_ZA1 & Sp_Sele & Sp_ZA2)
+            Try : System.Diagnostics.Process.Start(Sp_GrA & pelte & Sp_ZA1 & Sp_Sele & Sp_ZA2) : Catch ex As Exception : End Try      'kein Browser
         End If
     End Sub
 End Module

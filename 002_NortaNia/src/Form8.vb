@@ -54,7 +54,7 @@ Public Class Form8
         NSpeicherpfad.Text = Glvar.BPfadsp
         Dim notiz As String = Glvar.BNotiztext
         ' Stored notes use "|" as the line break, so a literal "|" returns as a break.
-        notiz = notiz.Replace("|", vbCr)
+        notiz = notiz.Replace("|", vbLf)
         notiz = notiz.Replace("|", vbLf)
         Notizentext.Text = notiz
         Me.Refresh()

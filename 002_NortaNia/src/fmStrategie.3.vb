@@ -136,7 +136,7 @@ Partial Public Class fmStrategie
         ' Help opens only while Helpaktiv is "n". HelpEnt is set before the browser starts.
         If Helpaktiv = "n" Then
             HelpEnt = "H"
-            Process.Start("http://optionshilfe.example/VDM/HELP/lokstrt.html")
+            Try : Process.Start("http://optionshilfe.example/VDM/HELP/lokstrt.html") : Catch ex As Exception : End Try      'kein Browser
         End If
     End Sub
     'Ab hier Strategiefenster
