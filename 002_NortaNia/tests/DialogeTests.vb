@@ -22,7 +22,7 @@ Public Class DialogeTests
     ''' Entwicklung" shows it: the DEMO INDEX call 18250 bought on 22.03.2024 in row 1.
     ''' </summary>
     Private Shared Function Oeffne() As fmStrategie
-        Programm.MitDemodaten()
+        If Not File.Exists(Path.Combine(Programm.Wurzel, "BOERSEN", "EUREX_1", "20240322_01ooo.dat")) Then Programm.MitDemodaten()
         Programm.Starte()
         Glvar.RegKfA = "K"c
         Dim f As fmStrategie = NortaNia.My.MyProject.Forms.fmStrategie
