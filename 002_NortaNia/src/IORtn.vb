@@ -1193,7 +1193,7 @@ F23a:       Call EztaTstaCL()
                 fdnlgth = Len(sdnm)
                 ' lw is the position of the last backslash, or 0 for a bare name.
                 For z = 1 To fdnlgth
-                    If Mid(sdnm, z, 1) = "\" Then
+                    If Mid(sdnm, z, 1) = "\" Or Mid(sdnm, z, 1) = "/" Then
                         lw = z
                     End If
                 Next z
@@ -1931,7 +1931,7 @@ F23a:       Call EztaTstaCL()
         Dim z, ly As Integer
         ly = Len(gpfd)
         For z = 1 To ly
-            If Mid(gpfd, z, 1) = "\" Then gpfn = z
+            If Mid(gpfd, z, 1) = "\" Or Mid(gpfd, z, 1) = "/" Then gpfn = z
         Next z
         ' Strips the path and exactly 4 more characters, so "C:\a\b.txt" gives "b".
         Return Mid(gpfd, gpfn + 1, ly - gpfn - 4)
