@@ -9,11 +9,12 @@ Public Class Form11
     Private Sub Form11_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Zllbl.Text = AnzOTs
         Me.Text = AnzOTs & "  " & Me.Text
-        VdmInfo = "a"
+        PellaniaInfo = "a"
         Me.Left = XHFStart
         Me.Top = YHFStart
         InfoLabel.BackColor = Bgc
         Me.Refresh()
+        If Not System.IO.File.Exists(Tp_20) Then Form12.SWDld1(TV_15S, Tp_20)     'Erststart: noch nicht geholt
         fs = New System.IO.FileStream(Tp_20, System.IO.FileMode.Open)
         sw = New System.IO.StreamReader(fs)
         Do While sw.Peek <> -1
@@ -187,11 +188,11 @@ Public Class Form11
 
     Private Sub Download10_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This covers closes that do not go through the close label.
-        VdmInfo = "n"
+        PellaniaInfo = "n"
     End Sub
 
     Private Sub LDlClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDlClose.Click
-        VdmInfo = "n"
+        PellaniaInfo = "n"
         Me.Close()
     End Sub
 
