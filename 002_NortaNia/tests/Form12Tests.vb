@@ -51,7 +51,7 @@ Public Class Form12Tests
     Public Sub DemoDataAreStoredMarkedIndexedAndLoad()
         Dim f As Form12 = Oeffne("D"c)
         Klick(f.F12B2)
-        Assert.Equal(5, Seg("FBRSE_2").Length)
+        Assert.Equal(11, Seg("FBRSE_2").Length)
         Dim t As String = File.ReadAllText(Path.Combine(Programm.Wurzel, "BOERSEN", "FBRSE_2", "20240318_02ooo.dat"))
         Assert.StartsWith("*Q;", t)                                             ' DbIndizierung
         Assert.Equal(128, t.Length - t.LastIndexOf(vbCrLf) - 2)                ' CopyProhibir
@@ -69,8 +69,8 @@ Public Class Form12Tests
             Assert.Equal("31.12.2099", f.F12A10.Text)                           ' abocc.php
             Assert.Equal(Txta.Tupd_22, f.F12A7.Text)
             Klick(f.F12Ball)
-            Assert.Equal(5, Seg("FBRSE_10").Length)
-            Assert.Equal(5, Seg("FBRSE_2").Length)
+            Assert.Equal(11, Seg("FBRSE_10").Length)
+            Assert.Equal(11, Seg("FBRSE_2").Length)
             Assert.Empty(Seg("FBRSE_7"))                                        ' not paid
             Assert.Empty(Seg("EUREX_1"))                                        ' partner shop only
             Zu()

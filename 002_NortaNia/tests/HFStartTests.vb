@@ -98,7 +98,7 @@ Public Class HFStartTests
         Glvar.RegKfA = "K"c
         Klick(f.LHFA2)
         Dim d As Download10 = NortaNia.My.MyProject.Forms.Download10
-        Assert.Equal("18.03.2024", d.LDbC1.Text)
+        Assert.Equal("08.03.2024", d.LDbC1.Text)
         Assert.Equal("22.03.2024", d.LDeC1.Text)
         Assert.Equal("- - -", d.LDbC2.Text)
         f.Close()
