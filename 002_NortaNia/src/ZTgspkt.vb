@@ -107,7 +107,8 @@ Module ZTgspkt
 
     ''' <summary>
     ''' Writes today's time file for segment n from the newest day file, if that day is before
-    ''' today, is no time file itself and loads for the market in use (so it passed CopySchutz).
+    ''' today, is no time file itself and loads for the market in use (so it passed CopySchutz), and
+    ''' today is no later than its last option expiry (older data would give a day of expired series).
     ''' </summary>
     Private Sub TgpDatei(ByVal n As Integer)
         Try
@@ -116,7 +117,8 @@ Module ZTgspkt
             Dim Qd As Integer = Vali("&H" & Mid(Right(Q, 18), 1, 8))
             Dim Tx As String = IO.File.ReadAllText(Q), p As Integer = InStrRev(Tx, vbCrLf)
             If Qd >= Hd Or p = 0 Or InStr(Tx, ";*Z;") > 0 Then Exit Sub
-            If GesMrktLadS(EFxq, EBrse, Hex(Qd), EISIN, RegKfA).Erg <> "Data" Then Exit Sub
+            Dim G As GMrkt = GesMrktLadS(EFxq, EBrse, Hex(Qd), EISIN, RegKfA)
+            If G.Erg <> "Data" OrElse G.iOpt.Length = 0 OrElse Hd > Vali("&H" & G.iOpt(G.iOpt.Length - 1).Vrf) Then Exit Sub
             Dim Z As String = Tp_10 & EBrse & "\" & Hex(Hd) & Mid(Right(Q, 18), 9)
             IO.File.WriteAllText(Z, Left(Tx, p + 1) & ";*Z;" & Hex(Qd) & ";" & vbCrLf & Mid(Tx, p + 2))
             ZtPaketH(n) = Z
