@@ -106,13 +106,13 @@ Module ZTgspkt
     End Sub
 
     ''' <summary>
-    ''' Writes today's time file for segment n from the newest day file, if that day is before
+    ''' Writes the time file of today (RegaDatum) for segment n from the newest day file, if that day is before
     ''' today, is no time file itself and loads for the market in use (so it passed CopySchutz), and
     ''' today is no later than its last option expiry (older data would give a day of expired series).
     ''' </summary>
     Private Sub TgpDatei(ByVal n As Integer)
         Try
-            Dim Q As String = TgpNst(Tp_10 & EBrse), Hd As Integer = Vali("&H" & Format(Today, "yyyyMMdd"))
+            Dim Q As String = TgpNst(Tp_10 & EBrse), Hd As Integer = RegaDatum
             If Q = "" Then Exit Sub
             Dim Qd As Integer = Vali("&H" & Mid(Right(Q, 18), 1, 8))
             Dim Tx As String = IO.File.ReadAllText(Q), p As Integer = InStrRev(Tx, vbCrLf)
@@ -120,6 +120,7 @@ Module ZTgspkt
             Dim G As GMrkt = GesMrktLadS(EFxq, EBrse, Hex(Qd), EISIN, RegKfA)
             If G.Erg <> "Data" OrElse G.iOpt.Length = 0 OrElse Hd > Vali("&H" & G.iOpt(G.iOpt.Length - 1).Vrf) Then Exit Sub
             Dim Z As String = Tp_10 & EBrse & "\" & Hex(Hd) & Mid(Right(Q, 18), 9)
+            Tx = Replace(Tx, "*V;" & Hex(Qd), "*V;" & Hex(Hd), 1, 1)
             IO.File.WriteAllText(Z, Left(Tx, p + 1) & ";*Z;" & Hex(Qd) & ";" & vbCrLf & Mid(Tx, p + 2))
             ZtPaketH(n) = Z
         Catch
