@@ -33,7 +33,7 @@ Public Class OTDatabaseTTests
         Dim T As String() = Db.DBEintraege("", "EUREX_1")
         Assert.Equal(13, T.Length) : Assert.Equal("20240307", T(1)) : Assert.Equal("20240322", T(12))
         Dim M As String() = Db.DBMaerkte("", "EUREX_1", "20240322")
-        Assert.Equal(3, M.Length) : Assert.StartsWith("DE000DMX0004;DEMO INDEX;", M(1))
+        Assert.Equal(3, M.Length) : Assert.StartsWith("DE000DMX0004;DEMO IDX;", M(1))
     End Sub
 
     <Fact>
