@@ -79,6 +79,12 @@ Partial Public Class GSentw
 
     End Sub
 
+    Private Sub GSentw_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        ' Mono clips a CreateGraphics surface to the part visible when it is made; at Load nothing is.
+        MBfw = BCcw.Allocate(GrFld.CreateGraphics(), GrFld.ClientRectangle)
+        GSentwG.GeGraus()
+    End Sub
+
     Private Function TscrAktDat(Tage As Integer) As Integer
         ' P9Fusscr,P9Fusscr2,P9Fusscr3 
         Dim inx As Integer

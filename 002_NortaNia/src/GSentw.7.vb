@@ -272,7 +272,7 @@ einega:
     ''' Both snapshot buttons are blocked while either of their flags is "a". Both paths set their
     ''' flag, start GSeMf1 and OR 17 into GrSmARef.
     ''' </summary>
-    Private Sub GP9BSnl_Click(sender As Object, e As EventArgs) Handles GP9BSnl.Click
+    Private Sub GP9BSnl_Click(sender As Object, e As EventArgs) Handles GP9BSnl.Click, GP9BSns.Click
         Dim name As String = sender.name.ToString
         If Glvar.GP9BFlSnl = "a" Or Glvar.GP9BFlSns = "a" Then
             Exit Sub
@@ -300,14 +300,14 @@ einega:
             GSeMf1.Start() : Glvar.GrSmARef = Glvar.GrSmARef Or 17 << 0
         End If
     End Sub
-    Private Sub GP9BSnl_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSnl.MouseEnter
+    Private Sub GP9BSnl_MouseEnter(sender As Object, e As EventArgs) Handles GP9BSnl.MouseEnter, GP9BSns.MouseEnter
         Dim name As String = sender.name.ToString
         If name = "GP9BSnl" Then FormToolTipGSentw.TTa(GSeP9.Location + GP9BSnl.Location, 72)
         If name = "GP9BSns" Then FormToolTipGSentw.TTa(GSeP9.Location + GP9BSns.Location, 69)
         If name = "GP9BSnl" And Glvar.GP9BFlSnl = "i" Then GP9BSnl.Image = HFStart.GSeGhR : Exit Sub
         If name = "GP9BSns" And Glvar.GP9BFlSns = "i" Then GP9BSns.Image = HFStart.GSeGhR : Exit Sub
     End Sub
-    Private Sub GP9BSnl_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSnl.MouseLeave
+    Private Sub GP9BSnl_MouseLeave(sender As Object, e As EventArgs) Handles GP9BSnl.MouseLeave, GP9BSns.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -346,7 +346,7 @@ einega:
     ''' <summary>
     ''' Step clicks pass only while GrSmARef is zero or less. An accepted step ORs 17 into GrSmARef.
     ''' </summary>
-    Private Sub GP9Stdn_Click(sender As Object, e As EventArgs) Handles GP9Stdn.Click
+    Private Sub GP9Stdn_Click(sender As Object, e As EventArgs) Handles GP9Stdn.Click, GP9Stup.Click
         If Glvar.GrSmARef <= 0 Then
             Dim name As String = sender.name.ToString
             If name = "GP9Stup" Then Eingb.Eingabe("K", 0, "Stepg", "Stepup_Click", "")
@@ -363,12 +363,12 @@ einega:
             Glvar.GrSmARef = Glvar.GrSmARef Or 17 << 0
         End If
     End Sub
-    Private Sub GP9Stdn_MouseEnter(sender As Object, e As EventArgs) Handles GP9Stdn.MouseEnter
+    Private Sub GP9Stdn_MouseEnter(sender As Object, e As EventArgs) Handles GP9Stdn.MouseEnter, GP9Stup.MouseEnter
         Dim name As String = sender.name.ToString
         If name = "GP9Stup" Then GP9Stup.Image = HFStart.up1bR : FormToolTipGSentw.TTa(GSeP9.Location + GP9Stup.Location, 89)
         If name = "GP9Stdn" Then GP9Stdn.Image = HFStart.down1bR : FormToolTipGSentw.TTa(GSeP9.Location + GP9Stdn.Location, 90)
     End Sub
-    Private Sub GP9Stdn_MouseLeave(sender As Object, e As EventArgs) Handles GP9Stdn.MouseLeave
+    Private Sub GP9Stdn_MouseLeave(sender As Object, e As EventArgs) Handles GP9Stdn.MouseLeave, GP9Stup.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -407,7 +407,7 @@ einega:
 #End Region
 
 #Region "manuelle Dateneingabe"
-    Private Sub GP9Hiup_Click(sender As Object, e As EventArgs) Handles GP9Hiup.Click
+    Private Sub GP9Hiup_Click(sender As Object, e As EventArgs) Handles GP9Hiup.Click, GP9Hidn.Click
         Dim name As String = sender.name.ToString
         ' For any sender other than the two history buttons, updn stays empty and is passed on as
         ' such.

@@ -1,7 +1,7 @@
 Partial Public Class GSentw
     Inherits System.Windows.Forms.Form
 
-    Private Sub GP9Hiup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseEnter
+    Private Sub GP9Hiup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseEnter, GP9Hidn.MouseEnter
         ' Up and down share this handler and are told apart by control name.
         Dim GP9labt As String = sender.name.ToString
 
@@ -15,7 +15,7 @@ Partial Public Class GSentw
         End If
     End Sub
 
-    Private Sub GP9Hiup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseLeave
+    Private Sub GP9Hiup_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GP9Hiup.MouseLeave, GP9Hidn.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
         GSeagb()
     End Sub
@@ -291,12 +291,13 @@ Partial Public Class GSentw
             newG.DrawImageUnscaled(bmpg, 0, 0)
 
             'Signum
+            ' GDI+ opens and writes image files itself, past Mono's path mapping: native separators.
             If IO.File.Exists(Glvar.Tp_25c) Then
-                Dim bmpS As System.Drawing.Bitmap = System.Drawing.Image.FromFile(Glvar.Tp_25c)
+                Dim bmpS As System.Drawing.Bitmap = System.Drawing.Image.FromFile(Replace(Glvar.Tp_25c, "\", IO.Path.DirectorySeparatorChar))
                 newG.DrawImageUnscaled(bmpS, 44, 25)
             End If
 
-            bmpA.Save(Glvar.Tp_15a, System.Drawing.Imaging.ImageFormat.Png)
+            bmpA.Save(Replace(Glvar.Tp_15a, "\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             ' Put it on the clipboard as a DataObject
             System.Windows.Forms.Clipboard.Clear()
             System.Windows.Forms.Clipboard.SetDataObject(bmpA)
@@ -320,7 +321,7 @@ Partial Public Class GSentw
 
             'Signum
             If IO.File.Exists(Glvar.Tp_25d) Then
-                Dim bmpS As System.Drawing.Bitmap = System.Drawing.Image.FromFile(Glvar.Tp_25d)
+                Dim bmpS As System.Drawing.Bitmap = System.Drawing.Image.FromFile(Replace(Glvar.Tp_25d, "\", IO.Path.DirectorySeparatorChar))
 
                 Dim XPos As Integer
                 Dim Brth As Integer
@@ -335,7 +336,7 @@ Partial Public Class GSentw
                 bmpS.Dispose()
             End If
 
-            bmp.Save(Glvar.Tp_15b, System.Drawing.Imaging.ImageFormat.Png)
+            bmp.Save(Replace(Glvar.Tp_15b, "\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             newG.Dispose()
 
         End Using

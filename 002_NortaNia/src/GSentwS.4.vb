@@ -333,7 +333,7 @@ Partial Module GSentwS
         End If
 
         ' The log is written only once, because schgz blocks further writes until the start date
-        ' resets it. Example: Tp_28a "log.txt" and AnzOTs "3" give "log_3.txt", then "log_3_3.csv"
+        ' resets it. Example: Tp_28a "log.txt" and AnzOTs "3" give "log_3.txt", then "log_3.csv"
         ' with the same semicolon text.
         If GP9PD = GP9SEd And schgz = 0 And GP9FlMov = "a"c Then
             Dim ST As String = Tp_28a
@@ -341,8 +341,7 @@ Partial Module GSentwS
             ST = Replace(ST, ".txt", "")
             ST = ST & "_" & Trim(AnzOTs) & ".txt"
             My.Computer.FileSystem.WriteAllText(ST, Hdgbrcht, False)
-            ST = Replace(ST, ".txt", "")
-            ST = ST & "_" & Trim(AnzOTs) & ".csv"
+            ST = Replace(ST, ".txt", ".csv")
             My.Computer.FileSystem.WriteAllText(ST, Hdgbrcht, False)
             schgz = 1
         End If

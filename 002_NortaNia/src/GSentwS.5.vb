@@ -170,7 +170,7 @@ aufcont:
         Dim HVla As Single = 0
         For bee = 1 To 2
             If Glvar.EBTraa(bee) = "a" _
-             And Not (Prjd < Glvar.EOHdt(bee) Or Prjd > Glvar.EVT(bee)) _
+             And Prjd >= Glvar.EBHdt(bee) _
               Then
 
                 Dim ddx As Single = Glvar.EBBzvh(bee) * Glvar.EBKA(bee)
