@@ -1,6 +1,7 @@
 ' Stand-in for the vendor's outside servers, written from the program's callers (HFStart,
 ' Registrierung, Form12.*, OHLCextEinholen, OPb): data/update server, subscription query, licence
-' server (always refuses), OHLC and time server. Serves www\ (mirroring the URL paths) and, for
+' server (always refuses), OHLC and time server, the user's upload server (GSentw; kept in www\ic\).
+' Serves www\ (mirroring the URL paths) and, for
 ' /PELLANIA/BOERSEN/, the day files of the data folder (argument 1, else 002_NortaNia\src\Demo\BOERSEN);
 ' every other answer is computed from them and the request. Port 80; host names: hosts.sh.
 Imports System.IO
@@ -78,6 +79,12 @@ Module VendorServer
                     Next
                 Next
                 Zl.Sort() : T = String.Concat(Zl)
+            Case N Like "upload?.php"                                      ' GSentw.GrafikforaufServer (IORtn.VDMIC): one file, multipart
+                Dim Bd() As Byte = New BinaryReader(C.Request.InputStream).ReadBytes(CInt(C.Request.ContentLength64))
+                Dim S As String = Encoding.GetEncoding(28591).GetString(Bd), k As Integer = S.IndexOf(vbLf, S.IndexOf(vbLf, S.IndexOf("octet-stream")) + 1) + 1
+                Directory.CreateDirectory(Path.Combine(W, "ic")) : File.WriteAllBytes(Path.Combine(W, "ic", N), Bd.Skip(k).Take(S.LastIndexOf(vbCrLf & "--") - k).ToArray) : T = ""
+            Case N Like "rename?.php"                                      ' the upload becomes www/ic/<name>.png or .txt (Form9's default address)
+                File.Copy(Path.Combine(W, "ic", "upload" & Mid(N, 7)), Path.Combine(W, "ic", Q("name") & If(Mid(N, 7, 1) = "B", ".png", ".txt")), True) : T = ""
             Case N Like "*ooo.dat" : T = String.Join(vbCrLf, Zln(F)) & vbCrLf   ' the client adds its own copy mark
             Case Else : Bt = File.ReadAllBytes(F)
         End Select
