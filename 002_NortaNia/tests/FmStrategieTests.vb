@@ -22,16 +22,6 @@ Public Class FmStrategieTests
         NortaNia.My.MyProject.Forms.HFStart.Close()
     End Sub
 
-    ''' <summary>Raises a control's event as the user does (On&lt;Event&gt;).</summary>
-    Shared Sub Ereignis(c As Control, n As String, e As EventArgs)
-        GetType(Control).GetMethod(n, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-        Application.DoEvents()
-    End Sub
-
-    Shared Sub Klick(c As Control)
-        Ereignis(c, "OnClick", EventArgs.Empty)
-    End Sub
-
     Shared Sub Maus(c As Control, Optional b As MouseButtons = MouseButtons.Left)
         Ereignis(c, "OnMouseDown", New MouseEventArgs(b, 1, 0, 0, 0))
     End Sub

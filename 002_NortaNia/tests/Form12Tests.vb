@@ -11,16 +11,6 @@ Imports Xunit
 Public Class Form12Tests
     Shared ReadOnly Www As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www"))
 
-    ''' <summary>Raises a control's event as the user does (On&lt;Event&gt;).</summary>
-    Shared Sub Ereignis(c As Control, n As String, e As EventArgs)
-        GetType(Control).GetMethod(n, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-        Application.DoEvents()
-    End Sub
-
-    Shared Sub Klick(c As Control)
-        Ereignis(c, "OnClick", EventArgs.Empty)
-    End Sub
-
     ''' <summary>Fresh root, the main window, licence kind Kf from the test, then the Update button.</summary>
     Shared Function Oeffne(Kf As Char) As Form12
         Programm.Neu()

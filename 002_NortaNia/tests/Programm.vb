@@ -35,4 +35,14 @@ Public Module Programm
         Next
         Glvar.FrmMBn = "a"
     End Sub
+
+    ''' <summary>Raises a control's event as the user does (On&lt;Event&gt;).</summary>
+    Public Sub Ereignis(c As Control, n As String, e As EventArgs)
+        GetType(Control).GetMethod(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Klick(c As Control)
+        Ereignis(c, "OnClick", EventArgs.Empty)
+    End Sub
 End Module
