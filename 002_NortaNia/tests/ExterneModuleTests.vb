@@ -42,8 +42,8 @@ Public Class ExterneModuleTests
         Next
     End Sub
 
-    Private Sub Klick(c As Control)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+    Private Sub Klick(c As Control, Optional t As MouseButtons = MouseButtons.Left)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(t, 1, 0, 0, 0)})
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
         Application.DoEvents()
     End Sub
@@ -108,6 +108,25 @@ Public Class ExterneModuleTests
         Klick(f.CKAPI)
         Assert.True(B.WaitForExit(5000))
         Assert.Equal("i", Glvar.EAPIModus)
+    End Sub
+
+    <Fact>
+    Public Sub CBIBRightClickRepricesTheDayPackageAtTheQuotedIndex()
+        ' A right click asks the running bridge again with ZtAPIFlag "a": its quote moves the day
+        ' package (ZTgspkt) by the difference to the package's base.
+        Dim f As fmStrategie = Oeffne(False)
+        Klick(f.CBIB)
+        Warte(Function() Glvar.EXADV = "y")
+        Dim A As Single = Glvar.ZtAbglg, C0 As Single = Val(IORtn.GesMrktLadS(Glvar.EFxq, Glvar.EBrse, "20240322", Glvar.EISIN, Glvar.RegKfA).iOpt(0).CPr(0))
+        Dim E As String = Path.Combine(Programm.Wurzel, "BOERSEN", "EUREX_1")
+        ' The market 100 points up: the bridge quotes the newest day file.
+        File.WriteAllText(Path.Combine(E, "20240325_01ooo.dat"), File.ReadAllText(Path.Combine(E, "20240322_01ooo.dat")).Replace(";18205.94;0;18205.94", ";18305.94;0;18305.94"))
+        Klick(f.CBIB, MouseButtons.Right)
+        Warte(Function() Glvar.ZtUDiffer > 0)
+        Assert.Equal(100.0F, Glvar.ZtUDiffer, 2) : Assert.Equal(18305.94F, Glvar.EKU(1))
+        Dim G = IORtn.GesMrktLadS(Glvar.EFxq, Glvar.EBrse, "20240322", Glvar.EISIN, Glvar.RegKfA)
+        Assert.Equal(A + 100, Val(G.ABg.ABgl), 2) : Assert.True(Val(G.iOpt(0).CPr(0)) > C0)
+        Klick(f.CKAPI)
     End Sub
 
     <Fact>
