@@ -2,7 +2,7 @@
 # Restores and builds the solution, then runs every test assembly under Mono with xunit's console
 # runner. WinForms needs a display: set DISPLAY to a running X server (e.g. Xvfb :99) first.
 # Run as root: the vendor server stand-in (stubs/VendorServer) listens on port 80 for the tests,
-# with the program's host names mapped to this machine by its hosts.sh.
+# with the program's host names mapped to this machine by its hosts.sh, and an FTP server on port 21.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build NortaNia.slnx -nologo -v q
@@ -11,7 +11,11 @@ export MONO_IOMAP=all
 bash stubs/VendorServer/hosts.sh
 mono stubs/VendorServer/bin/Debug/net48/VendorServer.exe &
 server=$!
-trap 'kill $server 2>/dev/null || true' EXIT
+# The user's FTP server of the simulation window's upload (Form9's FTP address), Debian's
+# pyftpdlib on port 21, sharing the vendor stand-in's www.
+/usr/bin/python3 -m pyftpdlib -p 21 -w -d stubs/VendorServer/www -u pellania -P pellania 2>/dev/null &
+ftp=$!
+trap 'kill $server $ftp 2>/dev/null || true' EXIT
 failed=0
 out=$(mktemp)
 # The program keeps its state in modules and default form instances: each test class runs in a

@@ -435,9 +435,9 @@ RstRbnH:
             End If
 
             Try
-                ' Passing True shows the progress dialog. 500 is the connection timeout in
-                ' milliseconds, and a cancel throws no exception.
-                My.Computer.Network.UploadFile(Glvar.Tp_15b, ftpaddress & Glvar.FTPFilenamem & ".png", ftpbenutzer, ftppasswort, True, 500, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                ' No progress dialog: Mono's cannot be built and throws. 500 is the connection
+                ' timeout in milliseconds, and a cancel throws no exception.
+                My.Computer.Network.UploadFile(Glvar.Tp_15b, ftpaddress & Glvar.FTPFilenamem & ".png", ftpbenutzer, ftppasswort, False, 500, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             Catch ex As Exception
                 Msgbtxt = TGS_125
                 StepMsg.StepMsgT()
@@ -462,7 +462,7 @@ RstRbnH:
                 'umbenennen
                 PIaufruf(httpaddress & "cgixbin/renameS.php" & "?name=" & Glvar.HTTPFilenamem)
             Else
-                My.Computer.Network.UploadFile(Pfad, ftpaddress & stengw & ".txt", ftpbenutzer, ftppasswort, True, 500, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.Network.UploadFile(Pfad, ftpaddress & stengw & ".txt", ftpbenutzer, ftppasswort, False, 500, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
 
             End If
         Catch ex As Exception

@@ -218,6 +218,22 @@ Public Class GSentwTests
     End Sub
 
     <Fact>
+    Public Sub CopyWithFtpUploadsImageAndStrategyToTheFtpAddress()
+        Dim g As GSentw = Oeffne()
+        File.WriteAllText(Datei("VDSYST", "KundenSpezEinstellungen.txt"), "COPY: JA")
+        Glvar.RegistrierungsErgebnis = "o"c
+        KundenspezEinstlngn.KdspzfL()
+        ' Form9 with FTP: the FTP server of test.sh on this machine shares the vendor stand-in's www.
+        Glvar.FTPStoSm = True : Glvar.HTTPUpldm = False : Glvar.FTPSfitsm = True
+        Glvar.FTPAdressem = "ftp://localhost/ic" : Glvar.FTPUsernamem = "pellania" : Glvar.FTPPasswordm = "pellania" : Glvar.FTPFilenamem = "GSentwFtp"
+        Directory.CreateDirectory(Ic)
+        Klick(g.GP9Info)
+        Assert.Equal(File.ReadAllBytes(Datei("DOKUMENTATION", "ToServerImage.png")), File.ReadAllBytes(Path.Combine(Ic, "GSentwFtp.png")))
+        Assert.Equal(File.ReadAllBytes(Datei("STRATEGIEN", "GSentwFtp.txt")), File.ReadAllBytes(Path.Combine(Ic, "GSentwFtp.txt")))
+        Directory.Delete(Ic, True)
+    End Sub
+
+    <Fact>
     Public Sub DownloadLoadsTheStrategyFromTheHttpAddress()
         Dim g As GSentw = Oeffne()
         IORtn.Strategiefileschreiben("GSentwLaden", 0)
