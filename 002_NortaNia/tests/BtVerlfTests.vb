@@ -6,7 +6,7 @@ Imports Xunit
 Public Class BtVerlfTests
 
     ''' <summary>
-    ''' Licence kind K from the test, fmStrategie open, a DEMO INDEX call spread bought on Hdt (buy
+    ''' Licence kind K from the test, fmStrategie open, a DEMO IDX call spread bought on Hdt (buy
     ''' 18000 at 287.5, sell 18250 at 176.6, 5 per point, expiry Vrf) loaded by IORtn.Strategiefilelesen
     ''' from a file laid out as Strategiefileschreiben writes it, then the Auswertung button.
     ''' </summary>
@@ -21,7 +21,7 @@ Public Class BtVerlfTests
                     For Each w In Split(Wt, ";") : S.Add("Feld:                     " & w) : Next
                     S.Add("")
                 End Sub
-        B("1*", "EUREX_1;" & Hdt & ";DEMO INDEX;S;17;90;17;90;0;0;5;25;0;E;_;0;0;i;i")
+        B("1*", "EUREX_1;" & Hdt & ";DEMO IDX;S;17;90;17;90;0;0;5;25;0;E;_;0;0;i;i")
         B("2*", "0;0")
         B("3*", "a;b;C;" & Hdt & ";17932.68;" & Vrf & ";18000;287.5;1;32;13.72;3.87;0;a;s;C;" & Hdt & ";17932.68;" & Vrf & ";18250;176.6;1;32;13.43;3.87;0")
         B("4*", "i;b;U;" & Hdt & ";0;0;0;0;0;1")

@@ -19,7 +19,7 @@ Public Class DialogeTests
 
     ''' <summary>
     ''' Demo data, main window, licence kind K from the test, then fmStrategie as "Strategie
-    ''' Entwicklung" shows it: the DEMO INDEX call 18250 bought on 22.03.2024 in row 1.
+    ''' Entwicklung" shows it: the DEMO IDX call 18250 bought on 22.03.2024 in row 1.
     ''' </summary>
     Private Shared Function Oeffne() As fmStrategie
         If Not File.Exists(Path.Combine(Programm.Wurzel, "BOERSEN", "EUREX_1", "20240322_01ooo.dat")) Then Programm.MitDemodaten()
@@ -109,7 +109,7 @@ Public Class DialogeTests
     End Sub
 
     ''' <summary>
-    ''' Day files for DEMO INDEX on the weekdays from 1.6.2020 to 15.3.2024 before the demo week:
+    ''' Day files for DEMO IDX on the weekdays from 1.6.2020 to 15.3.2024 before the demo week:
     ''' closes alternate 18000 / 18360, each day's range is 2 % of the close (high +1 %, low -1 %).
     ''' </summary>
     Private Shared Sub Verlauf()
@@ -118,7 +118,7 @@ Public Class DialogeTests
             If d.DayOfWeek <> DayOfWeek.Saturday And d.DayOfWeek <> DayOfWeek.Sunday Then
                 Dim t As String = d.ToString("yyyyMMdd"), c As Single = If(i Mod 2 = 0, 18000, 18360)
                 File.WriteAllText(Path.Combine(Programm.Wurzel, "BOERSEN", "EUREX_1", t & "_01ooo.dat"),
-                    String.Format(CultureInfo.InvariantCulture, "*V;{0};01;0;1" & vbCrLf & "*U;DE000DMX0004;DEMO INDEX;FO;Demo Index Performance;EUREX Index;DMX000;DMX;DEE_____0A;EUR;{0};1" & vbCrLf &
+                    String.Format(CultureInfo.InvariantCulture, "*V;{0};01;0;1" & vbCrLf & "*U;DE000DMX0004;DEMO IDX;FO;Demo Index Performance;EUREX Index;DMX000;DMX;DEE_____0A;EUR;{0};1" & vbCrLf &
                                   "*K;{1};{2};{3};{1};0;{1}" & vbCrLf, t, c, c * 1.01, c * 0.99))
                 i += 1
             End If

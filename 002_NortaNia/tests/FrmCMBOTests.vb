@@ -13,7 +13,7 @@ Public Class FrmCMBOTests
     End Sub
 
     ''' <summary>
-    ''' Opens fmStrategie and loads a DEMO INDEX bull call spread into it (buy 10 18000 at 287.5, sell
+    ''' Opens fmStrategie and loads a DEMO IDX bull call spread into it (buy 10 18000 at 287.5, sell
     ''' 10 18250 at 176.6, fee 1.5) through IORtn.Strategiefilelesen, with the licence set here; opens
     ''' FrmCMBO on it as fmStrategie's COMBO button does, then opens the position and selects both legs.
     ''' </summary>
@@ -23,7 +23,7 @@ Public Class FrmCMBOTests
         Glvar.RegKfA = "K"c
         NortaNia.My.MyProject.Forms.fmStrategie.Show()
         Dim S As New List(Of String) From {"Strategiefile:", "", "1*"}
-        For Each w As String In {"EUREX_1", "20240318", "DEMO INDEX", "S", "17", "90", "17", "90", "0", "0", "5", "25", "0", "E", "_", "0", "0", "i", "i"}
+        For Each w As String In {"EUREX_1", "20240318", "DEMO IDX", "S", "17", "90", "17", "90", "0", "0", "5", "25", "0", "E", "_", "0", "0", "i", "i"}
             S.Add("Feld:                     " & w)
         Next
         S.AddRange({"", "2*", "Feld:                     0", "Feld:                     0", "", "3*"})
