@@ -19,24 +19,27 @@ trap 'kill $server $ftp 2>/dev/null || true' EXIT
 failed=0
 out=$(mktemp)
 # The program keeps its state in modules and default form instances: each test class runs in a
-# process of its own.
+# process of its own. -noappdomain: Mono's runner could stall unloading the test domain after the
+# last test (its timer thread aborted), before the summary.
 for dll in */tests/bin/Debug/net48/*.Tests.dll; do
     ns=$(basename "$dll" .Tests.dll)Tests
     for c in $(grep -ho "^Public Class [A-Za-z0-9_]*Tests" "${dll%%/bin/*}"/*.vb | awk '{print $3}'); do
         log=$(mktemp)
-        mono "$runner" "$dll" -noshadow -class "$ns.$c" > "$log" 2>&1 &
+        mono "$runner" "$dll" -noshadow -noappdomain -class "$ns.$c" > "$log" 2>&1 &
         pid=$!
-        # Mono may hang unloading the test domain after the summary (a timer thread): the
-        # runner's own summary line decides, and a runner still there 20 s after it is ended.
-        for i in $(seq 1 1200); do
+        # The runner's own summary line decides. A runner still there 20 s after it (a thread of
+        # the program), or with no summary after 300 s, is ended; the latter counts as failed.
+        for i in $(seq 1 300); do
             kill -0 $pid 2>/dev/null || break
             if grep -q "Total:" "$log"; then
                 for j in $(seq 1 20); do kill -0 $pid 2>/dev/null || break; sleep 1; done
-                kill $pid 2>/dev/null || true; break
+                break
             fi
             sleep 1
         done
+        kill -9 $pid 2>/dev/null || true
         wait $pid || true
+        grep -q "Total:" "$log" || echo "   $ns.$c  Total: 1, Errors: 1, Failed: 0 (no summary, runner ended)" >> "$log"
         cat "$log" | tee -a "$out"
         grep -q "Total: [0-9]*, Errors: 0, Failed: 0" "$log" || failed=1
         rm -f "$log"

@@ -9,7 +9,7 @@ Imports Xunit
 ''' </summary>
 Public Class ExterneModuleTests
     Implements IDisposable
-    Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "ExterneModule"))
+    Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Testordner, "..", "..", "..", "..", "..", "stubs", "ExterneModule"))
     ReadOnly V As String = Path.Combine(Programm.Wurzel, "VDSYST"), S As String = Path.Combine(Programm.Wurzel, "STRATEGIEN")
     Dim B As Process
 

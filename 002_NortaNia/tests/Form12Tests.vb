@@ -9,7 +9,7 @@ Imports Xunit
 ''' there by the test itself and removed again.
 ''' </summary>
 Public Class Form12Tests
-    Shared ReadOnly Www As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www"))
+    Shared ReadOnly Www As String = Path.GetFullPath(Path.Combine(Testordner, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www"))
 
     ''' <summary>Fresh root, the main window, licence kind Kf from the test, then the Update button.</summary>
     Shared Function Oeffne(Kf As Char) As Form12

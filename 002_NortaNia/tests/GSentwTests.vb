@@ -9,7 +9,7 @@ Imports Xunit
 ''' </summary>
 Public Class GSentwTests
     Implements IClassFixture(Of Herstellerserver), IDisposable
-    Shared ReadOnly Ic As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www", "ic"))
+    Shared ReadOnly Ic As String = Path.GetFullPath(Path.Combine(Testordner, "..", "..", "..", "..", "..", "stubs", "VendorServer", "www", "ic"))
 
     ''' <summary>Raises a control's event (On&lt;Ereignis&gt;) with the mouse button b.</summary>
     Shared Sub Klick(c As Control, Optional Ereignis As String = "OnClick", Optional b As MouseButtons = MouseButtons.Left)

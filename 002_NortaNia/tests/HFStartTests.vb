@@ -9,7 +9,7 @@ Public Class Herstellerserver
 
     Public Sub New()
         If Offen() Then Exit Sub
-        P = Process.Start("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "VendorServer", "bin", "Debug", "net48", "VendorServer.exe"))
+        P = Process.Start("mono", Path.Combine(Testordner, "..", "..", "..", "..", "..", "stubs", "VendorServer", "bin", "Debug", "net48", "VendorServer.exe"))
         For i = 1 To 50
             If Offen() Then Exit For
             Threading.Thread.Sleep(100)

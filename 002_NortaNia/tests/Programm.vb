@@ -11,6 +11,8 @@ Imports Xunit
 ''' (StepMsg) are suppressed as the program does while one is open (FrmMBn = "a").
 ''' </summary>
 Public Module Programm
+    ''' <summary>The test assembly's folder (with the demo set); under -noappdomain the domain's base is the runner's.</summary>
+    Public ReadOnly Testordner As String = Path.GetDirectoryName(GetType(Programm).Assembly.Location)
     Public ReadOnly Wurzel As String = Path.Combine(Path.GetPathRoot(Directory.GetCurrentDirectory()), Glvar.Tp_Inst)
 
     Public Sub Neu()
@@ -29,7 +31,7 @@ Public Module Programm
     ''' <summary>The root as the program's start leaves it, with the demo day files.</summary>
     Public Sub MitDemodaten()
         If Not Directory.Exists(Path.Combine(Wurzel, "VDSYST")) Then Starte()
-        Dim q As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Demo", "BOERSEN", "EUREX_1")
+        Dim q As String = Path.Combine(Testordner, "Demo", "BOERSEN", "EUREX_1")
         For Each d As String In Directory.GetFiles(q)
             File.Copy(d, Path.Combine(Wurzel, "BOERSEN", "EUREX_1", Path.GetFileName(d)), True)
         Next
