@@ -107,7 +107,7 @@ Partial Public Class OptBrchngn
                     ' At a dividend step the node spots are divided by (1 - fraction), which
                     ' restores the level before the dividend.
                     If i1 = TDiv(i2) Then
-                        For i3 = 0 To i1 : opv(i3) = opv(i3) / (1.0! - TBDiv(i2)) : Next i3
+                        For i3 = 0 To i1 + 1 : opv(i3) = opv(i3) / (1.0! - TBDiv(i2)) : Next i3
                     End If
                 Next i2
             End If
@@ -129,7 +129,7 @@ Partial Public Class OptBrchngn
                 If i1 = 1 And (Gr = "a"c Or Gr = "d"c) Then OPc(1) = (f(1) - f(0)) / ((S * EME) - (S * a))
             End If
         Next i1
-        If EAOr = "E" Then OPc(0) = f(0) : Return OPc Else OPc(0) = z1s : Return OPc
+        OPc(0) = f(0) : Return OPc
 
     End Function
 
@@ -440,9 +440,9 @@ Partial Public Class OptBrchngn
         Dim UnivDt As Date
         UnivDt = New Date(jhr4, mnd2, tgD2, 0, 0, 0)
         Dim neulst As String
-        ' The Date becomes a string in the current culture's format; the Mid positions below
+        ' The Date becomes a string in the format dd.MM.yyyy; the Mid positions below
         ' expect the day first, then the month, then a four-digit year.
-        neulst = DateAdd("d", nT, UnivDt)
+        neulst = DateAdd("d", nT, UnivDt).ToString("dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture)
         batz = Mid(neulst, 7, 4) & Mid(neulst, 4, 2) & Mid(neulst, 1, 2)
         yyyDtneE = Val("&H" & batz)
 
