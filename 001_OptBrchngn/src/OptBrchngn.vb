@@ -230,7 +230,7 @@ Abzug:
         ' Spreads IDiv over the remaining days: IDiv 2.0, fDivCps 100 and Anzfh 50 give EP = 1.0.
         ' If the deduction would leave a quarter of spot or less, a quarter is deducted instead:
         ' KUl 100 with EP 80 becomes EP 25.
-        EP = zo.IDiv / fDivCps * Anzfh
+        EP = 0.0 : If fDivCps > 0 Then EP = zo.IDiv / fDivCps * Anzfh
         hz = zo.KUl
         If hz - EP <= hz / 4 Then EP = hz / 4
         Zins_As_Anfang = zo.Zins
@@ -332,7 +332,7 @@ err:
 
         nos = zo.nIter : TFd = zo.Pr : IDivb = zo.IDiv : zoIgr = zo.Gr
         ' At or after expiry, with no minute count, the result is IV 0 and Erg "o".
-        If zo.Prjd >= zo.Vrf And zo.VrfM < 0 Then GoTo IoW
+        If zo.Prjd >= zo.Vrf And zo.VrfM <= 0 Then GoTo IoW
         ' Gr "k" computes the price only, and 7 steps keep the search fast.
         zo.Gr = "k" : zo.nIter = 7 : hbdadtw = 0
         ' Steps IV up by 15 points until the model price exceeds the target. This assumes the
@@ -413,7 +413,7 @@ iLoop: ish = ish + 1 : Zinsr = Zinsr + 0.1!
             Vltlty = Vltlty / 2 : If Zinsr < 0.0 Then Zinsr = 0.0
             oP.Zins = Zinsr : oP.Pr = zsTFpt : IVbrchn(oP) : zsiv = oP.IV
             oC.Zins = Zinsr : oC.Pr = TFpt : IVbrchn(oC) : iv = oC.IV
-            Erg = "o" : If oP.Erg = "e"c Or oC.Erg = "e" Then Exit For
+            Erg = "o" : If oP.Erg = "e"c Or oC.Erg = "e" Then Erg = "e" : Exit For
             If zsiv < iv Then Zinsr = Zinsr + Vltlty Else Zinsr = Zinsr - Vltlty
         Next ish
         ' If an implied volatility fails during refinement, the rate from the scan is used.
@@ -492,7 +492,7 @@ baba5:
 baba8:
                 If cda.Erg = "o"c And pda.Erg = "o"c And staD < MTRGRZe Then Exit For
             Next ixa
-            zo.Erg = "o"
+            If cda.Erg = "o"c And pda.Erg = "o"c Then zo.Erg = "o" Else zo.Erg = "e"
             If cD < 0.0 Then cD = 0.0 : zo.Erg = "e"
             zo.IDiv = cD
         End If
