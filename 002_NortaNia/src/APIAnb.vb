@@ -103,12 +103,12 @@ Module APIAnb
         If Not (System.IO.File.Exists(Glvar.Tp_48)) Then
             Apistart = 0
         Else
-            If Not (System.IO.File.Exists(Trim(My.Computer.FileSystem.ReadAllText(Glvar.Tp_48)))) Then Apistart = 0
+            If Not (System.IO.File.Exists(My.Computer.FileSystem.ReadAllText(Glvar.Tp_48).Trim())) Then Apistart = 0
         End If
 
         If Apistart = 1 Then
             Try
-                Dim apip As String = My.Computer.FileSystem.ReadAllText(Glvar.Tp_48)
+                Dim apip As String = My.Computer.FileSystem.ReadAllText(Glvar.Tp_48).Trim()
                 Glvar.apiVT = 1
                 Eingb.SsfAOA("StrAPIin")
                 Glvar.apiVT = 0
@@ -658,7 +658,7 @@ ApiEnde:
         auH = 0
         Dim stnam As String = Glvar.Tp_51 & Trim(Glvar.AnzOTs) & ".txt"
 
-        ' auH stays 0 after a successful write, which ends the loop. Each failure waits 250 ms and
+        ' auH is set to 0 after a successful write, which ends the loop. Each failure waits 250 ms and
         ' retries, so there are at most four attempts.
         Do
             Try
@@ -676,6 +676,7 @@ ApiEnde:
                         Return "o.k."
                     End If
                 End If
+                auH = 0
             Catch
                 Threading.Thread.Sleep(250)
                 auH = auH + 1
@@ -1011,7 +1012,7 @@ ApiEnde:
             Glvar.APIBSx.FVrf = DUst(bdat)
             bdat = Acbat.KFt(zu).LDat
             Glvar.APIBSx.FLDat = DUst(bdat)
-            Glvar.APIBSx.FtBzv = Acbat.KFt(0).Bzv
+            Glvar.APIBSx.FtBzv = Acbat.KFt(zu).Bzv
             Glvar.APIBSx.MinPrv = Acbat.KFt(zu).MinPrv
 
         End If
@@ -1059,7 +1060,7 @@ ApiEnde:
         Return OApiE(Zi, Nr)
     End Function
     Public Function OrderOutUnd(ByVal Zi As Integer, ByVal Nr As String) As String
-        Acbat = IORtn.GesMrktLadS(Glvar.EFxq, Glvar.EBrse, Trim(Hex(Glvar.EOHdt(Zi))), Glvar.EISIN, Glvar.RegKfA)
+        Acbat = IORtn.GesMrktLadS(Glvar.EFxq, Glvar.EBrse, Trim(Hex(Glvar.EBHdt(Zi))), Glvar.EISIN, Glvar.RegKfA)
         If Acbat.Erg = "No Data" Then
             Return "FEHLER"
         End If
@@ -2006,8 +2007,12 @@ Mflh3:
         Next
         Ini = Ini & "**" & vbCrLf & vbCrLf
         Akt = 1
-        ' t1 and t2 depend only on the close, so the values from the option loop fit every
+        ' t1 and t2 depend only on the close, so the values set here fit every
         ' underlying line.
+        spru = Spr0 - Spr0 / 1000
+        spgu = Spr0 + Spr0 / 1000
+        t1 = Replace(Format(spru, "0.00##"), ",", ".")
+        t2 = Replace(Format(spgu, "0.00##"), ",", ".")
         Ini = Ini & "*" & vbCrLf & "Underlyings:" & vbCrLf
         For j = 1 To 2
             If Glvar.EBTra(j) = "a" Then
@@ -2018,13 +2023,13 @@ Mflh3:
             End If
         Next
         Ini = Ini & "**"
-        ' Write errors are ignored, and "o.k." is returned regardless.
+        ' A write error returns "FEHLER".
         Try
             Dim stnam As String = Glvar.Tp_52 & Trim(Glvar.AnzOTs) & ".txt"
             My.Computer.FileSystem.WriteAllText(stnam, Ini, False)
 
         Catch
-
+            Return "FEHLER"
         End Try
         Return "o.k."
 
