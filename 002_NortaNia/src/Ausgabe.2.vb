@@ -8,13 +8,13 @@ Partial Module Ausgabe
     ''' </summary>
     Public Sub Ausg()
         'Ausgabe der Optionsscheintabelle und der wesentlichen Daten
-        Dim Fnt7 As New Font("MicrosoftSF", 8.25, FontStyle.Regular)
+        Static Fnt7 As New Font("MicrosoftSF", 8.25, FontStyle.Regular)
         ' FntD7 and FntD7s share family, size and style but are separate objects. If the family is
         ' not installed, the Font constructor substitutes another family, so the look can differ
         ' between machines.
-        Dim FntD7 As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
-        Dim Fntk As New Font("MicrosoftSF", 7.25, FontStyle.Regular)
-        Dim FntD7s As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
+        Static FntD7 As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
+        Static Fntk As New Font("MicrosoftSF", 7.25, FontStyle.Regular)
+        Static FntD7s As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
         ' Bi, Ama and StrtegFarbe hold the same RGB value; changing one leaves the others
         ' unchanged. tAma has lower values in every channel.
         Dim Bi As Color = Color.FromArgb(12, 9, 157)
@@ -202,8 +202,8 @@ Partial Module Ausgabe
             fmStrategie.PAusuebng.Visible = True
             ' Zero and negative values show "  -" instead of a number.
             If EAPosi > 0 Then
-                ' Values 1 to 8 get a leading space. Values of 9 and above are written without it.
-                If EAPosi < 9 Then
+                ' Values 1 to 9 get a leading space. Values of 10 and above are written without it.
+                If EAPosi < 10 Then
                     fmStrategie.CAusuebng.Text = " " + CStr(EAPosi)
                 Else
                     fmStrategie.CAusuebng.Text = CStr(EAPosi)
