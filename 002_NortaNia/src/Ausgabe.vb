@@ -8,7 +8,7 @@ Partial Module Ausgabe
     Private MMFehler As Color = Color.FromArgb(255, 0, 255)           ' magenta
     Private White As Color = Color.FromArgb(255, 255, 255)            ' white
     Private MediumVioletRed As Color = Color.FromArgb(199, 21, 133)   ' medium violet red
-    Private DarkRed As Color = Color.FromArgb(199, 21, 133)
+    Private DarkRed As Color = Color.FromArgb(139, 0, 0)              ' dark red
     Private FbES1 As Color = Color.FromArgb(255, 249, 145)
     Private FbES2 As Color = Color.FromArgb(255, 255, 255)            ' white
     Private fws As Color = Color.FromArgb(255, 255, 255)              ' white
