@@ -66,6 +66,7 @@ Partial Public Class BtVerlf
                     Next
                     If test = 0 Then Exit Sub
                 End If
+                If test = 0 Then Exit Sub
                 If od.PC = "C" Then
                     od.IV = Vals(XOTDb(Ix).iOpt(i).CIV(k))
                     od.Pr = Vals(XOTDb(Ix).iOpt(i).CPr(k))
@@ -493,7 +494,7 @@ Ersat1:
 
         For Aca = 1 To 2
             If EBTra(Aca) = "a" Then
-                If bpkG(Aca).Prjd >= opkS(Aca).Prjd Then
+                If bpkG(Aca).Prjd >= bpkS(Aca).Prjd Then
                     ygl = ygl + bpkS(Aca).ges - bpkG(Aca).ges
                 End If
             End If
@@ -540,7 +541,7 @@ Ersat1:
                     b = LinInterp(tah, tau, tnu, tnp) : Skrt = Skrt Or 2 : Exit For
                 End If
             Next
-            If n1 <= 0 Then b = a0 : Gab = 0
+            If n1 < 0 Then b = a0 : Gab = 0
             YH0GUG(Ix) = b
             YH0PEs(Ix) = Skrt : YH0PEs(Ix + 1) = -1
             If Ix > 0 And Gab = 0 Then eTAusw = 1 : Exit Function
@@ -553,7 +554,7 @@ Ersat1:
                     If Not (GVE(n2) > PE) Then Exit For
                     PE = GVE(n2) : i1 = n2
                 Next
-                For n2 = ki To 0 Step -1
+                For n2 = ki - 1 To 0 Step -1
                     If Not (GVE(n2) > PE) Then Exit For
                     PE = GVE(n2) : i1 = n2
                 Next
@@ -581,7 +582,7 @@ Ersat1:
                 b = LinInterp(tah, tau, tnu, tnp) : Skrt = Skrt Or 32 : Exit For
             End If
         Next
-        If n3 <= 0 Then b = a0 : Gbc = 0
+        If n3 < 0 Then b = a0 : Gbc = 0
         YH0VUG(Ix) = b
         YH0PEs(Ix) = Skrt : YH0PEs(Ix + 1) = -1
         If Gbc = 0 Then eTAusw = 1 : Exit Function
@@ -591,7 +592,7 @@ Ersat1:
             If Not (GVE(n4) < PE) Then Exit For
             PE = GVE(n4) : i3 = n4
         Next
-        For n4 = ki To 0 Step -1
+        For n4 = ki - 1 To 0 Step -1
             If Not (GVE(n4) < PE) Then Exit For
             PE = GVE(n4) : i3 = n4
         Next
