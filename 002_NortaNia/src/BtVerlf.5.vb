@@ -282,7 +282,7 @@ Partial Public Class BtVerlf
             AwP1LVtg.Text = XH0Curr & Format(Zwst, "0.00") & "   "
             If AwP1BFlVtg = "a" Then
                 AwP1BVtg.Image = HFStart.GSeGaR : AwP1BVtg.ForeColor = Bgw
-                If EVortrag >= 0 Then AwP1LVtg.ForeColor = Vsf Else AwP1LVtg.ForeColor = Vfbr
+                If Zwst >= 0 Then AwP1LVtg.ForeColor = Vsf Else AwP1LVtg.ForeColor = Vfbr
             Else
                 AwP1BVtg.Image = HFStart.GSeGiR : AwP1BVtg.ForeColor = Vsf : AwP1LVtg.ForeColor = Vbsf1
             End If
@@ -452,7 +452,7 @@ Partial Public Class BtVerlf
 
         Y31TX = Y31TX & "Pos.: A  " & Strg1 & Format(YH0IA(FkIx), "0.00") & "   " & vbCrLf
         Y31TX = Y31TX & "Pos.: B  " & Strg1 & Format(YH0IB(FkIx), "0.00") & "   " & vbCrLf
-        Y31 = Len(Format(YH0IA(FkIx), "0.00") & "   ")
+        Y31 = Len(Format(YH0Id(FkIx), "0.00") & "   ")
         Y31 = 19 - Y31 : If Y31 < 1 Then Y31 = 1
         Strg1 = Mid(Strg1a, 1, Y31)
 
