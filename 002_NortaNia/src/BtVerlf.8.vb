@@ -465,7 +465,7 @@ Partial Public Class BtVerlf
         Dim xa As Integer
 
 
-        If RCS(2) = 0 And Butlr = 1 And RUS(2) = 0 Then
+        If RCS(2) = 0 And Butlr = 1 And RUS(0) = 1 And RUS(2) = 0 Then
 
             ' Pan: both ends shift by the drag delta. If one end would pass 0 or XH0eIx, the other
             ' end is pulled back by the overshoot so the width stays the same.
@@ -605,7 +605,7 @@ Partial Public Class BtVerlf
 
         ' Zoomgeschwindigkeit
 
-        zoff = CInt(Math.Sqrt(2 * (OTP - UTP) \ 100))
+        zoff = CInt(Math.Sqrt(Math.Abs(2 * (OTP - UTP) \ 100)))
         If zoff = 0 Then zoff = 1
 
         Wd = e.Delta
@@ -844,10 +844,11 @@ Partial Public Class BtVerlf
         End If
 
         ' Yes wenn der X-/Y-Cursor gerade nicht benutzt wird ist das PBXt egal
-        If paintai = 0 Then Exit Sub
+        If paintai = 0 Then myPen.Dispose() : Exit Sub
 
         If RCS(0) = 0 Then
             paintai = 0
+            myPen.Dispose()
             Exit Sub
         End If
 
@@ -917,6 +918,7 @@ Partial Public Class BtVerlf
 
         End If
         paintai = 0
+        myPen.Dispose()
     End Sub
     ''' <summary>
     ''' Shows the value labels for the pointer row and the date and info titles for index OUXi.
@@ -1013,6 +1015,7 @@ Partial Public Class BtVerlf
             LegFGu()
 
         End If
+        f.Dispose()
 
     End Sub
     ''' <summary>
