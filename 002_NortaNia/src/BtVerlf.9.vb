@@ -154,8 +154,10 @@ Partial Public Class BtVerlf
       Dim Ugf(4) As Single
       aw = Uebgf(0) : te = Uebgf(1)
       If aw > te Then aw = Uebgf(1) : te = Uebgf(0)
-      ' Equal ends are widened by 0.0001 so the span is never zero.
+      ' Equal ends are widened by 0.0001, or by a ten-thousandth of the value where rounding
+      ' swallows that, so the span is never zero.
       If te < aw + 0.0001 Then te = te + 0.0001F
+      If te <= aw Then te = aw + Abs(aw) * 0.0001F
       If te >= 0 And aw >= 0 Then
          ' If the lower end is above 15 percent of the upper, the grid is chosen from the span,
          ' otherwise from the upper end alone. Example: 20 and 95 give span 75, dGskogr step 10,
