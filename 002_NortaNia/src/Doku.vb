@@ -59,7 +59,7 @@ Module Doku
             End If
         Next
         bzt = 805311025
-        Dim hu As Integer = pru
+        Dim hu As Single = pru
         For i2 = 1 To 2
             If EBTra(i2) = "a" And EBHdt(i2) < bzt Then
                 bzt = EBHdt(i2)
