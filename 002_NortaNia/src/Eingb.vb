@@ -37,7 +37,7 @@ Module Eingb
             If EAPIModus = "a" Then
                 ' Both are substring tests against comma-joined lists, not exact name matches.
                 Dim API8 As Integer = InStr(APITrennen, Bschrbng)
-                Dim API81 As Integer = InStr(APITrennen1, Inhalt)
+                Dim API81 As Integer = If(Inhalt = "", 0, InStr(APITrennen1, Inhalt))
                 If API8 > 0 Or API81 > 0 Then apiVT = 2 : EAPIModus = "i" : EXADV = "n"
             End If
             If apiProcessId > 0 Then
@@ -66,7 +66,7 @@ Module Eingb
             If Inhalt = "" Then Return ""
             Eingabe = Eingabezahltolerant(Inhalt)
             If Eingabe = "" Then Return "" Else Tage = Vali(Eingabe)
-            If Tage > 0 Or Tage < 1000 Then EATbeD = Tage : AGIT.GesGr()
+            If Tage >= 0 And Tage < 1000 Then EATbeD = Tage : AGIT.GesGr()
             GoTo WVt1
         End If
         If Bschrbng = "Copy" Then
@@ -103,13 +103,13 @@ Module Eingb
             If Not File.Exists(Tp_47) Then
                 vermos = 0
             Else
-                If Not File.Exists(Trim(My.Computer.FileSystem.ReadAllText(Tp_47))) Then
+                If Not File.Exists(My.Computer.FileSystem.ReadAllText(Tp_47).Trim()) Then
                     vermos = 0
                 End If
             End If
             If vermos = 1 Then
                 Try
-                    Dim OrdrmdlpfadN As String = My.Computer.FileSystem.ReadAllText(Tp_47)
+                    Dim OrdrmdlpfadN As String = My.Computer.FileSystem.ReadAllText(Tp_47).Trim()
                     ' The strategy file is written before start, so the module reads the current
                     ' state. It gets AnzOTs and this process id.
                     Call SsfAOA("StrOrd")
@@ -150,7 +150,7 @@ Module Eingb
         If Bschrbng = "Kontraktwert" Then
             Eingabe = Eingabezahltolerant(Inhalt)
             If Eingabe = "" Then Return "" Else Bzvb = Vals(Eingabe)
-            If Bzvb > 0.0# Or Bzvb < 100000.0# Then EBzvO = Bzvb
+            If Bzvb > 0.0# And Bzvb < 100000.0# Then EBzvO = Bzvb
             Return ""
         End If
         If Bschrbng = "Warnung" Then
@@ -393,13 +393,13 @@ Module Eingb
                 If Not File.Exists(Tp_46) Then
                     vermos = 0
                 Else
-                    If Not File.Exists(Trim(My.Computer.FileSystem.ReadAllText(Tp_46))) Then
+                    If Not File.Exists(My.Computer.FileSystem.ReadAllText(Tp_46).Trim()) Then
                         vermos = 0
                     End If
                 End If
                 If vermos = 1 Then
                     Try
-                        Dim AdvpfadN As String = My.Computer.FileSystem.ReadAllText(Tp_46)
+                        Dim AdvpfadN As String = My.Computer.FileSystem.ReadAllText(Tp_46).Trim()
                         Call SsfAOA("Struebg")
                         advisorProcessId = Process.Start(AdvpfadN, String.Format("{0} {1}", AnzOTs, p1.Id)).Id
                     Catch ex As Exception
@@ -548,7 +548,7 @@ WVt1:   Return ""
         Next ABW1
         If NeuPo = 0 Then Exit Sub
         AoSZL = Split(ClbSrc, vbCrLf) : L = AoSZL.Length - 1 : If L < 6 Then Exit Sub
-        KuW = Val(Replace(AoSZL(4), ",", ".")) : EVortrag = EVortrag + KuW
+        KuW = Val(Replace(AoSZL(4), ",", "."))
 
         n = 0 '  Zähler Optionsanzahl AoS
         For ABW1 = 6 To L
@@ -559,6 +559,7 @@ WVt1:   Return ""
         If n > kMx Then Exit Sub
         PrsNbr = AoSZL(1)
         If InStr(PrsNbr, BISIN) < 10 Then Exit Sub              'ISIN stimmt nicht: Abbruch
+        EVortrag = EVortrag + KuW
 
         ' Lines are read bottom-up, and each leg goes into the highest-numbered free slot.
         For ABW1 = L To 6 Step -1
@@ -734,7 +735,7 @@ WVt1:   Return ""
             Eingabe = Eingabezahltolerant(Inhalt)
             If Eingabe = "" Then Return ""
             Stp = Vals(Eingabe)
-            If Stp > 0.0# Or Stp < 50.0# Then EZins(Zlnr) = Stp : Stx = OPbGr(Zlnr, "a") : EPr(Zlnr) = Stx
+            If Stp >= 0.0# And Stp < 50.0# Then EZins(Zlnr) = Stp : Stx = OPbGr(Zlnr, "a") : EPr(Zlnr) = Stx
             Return ""                    ' Eingabeopt Zins
         End If
         Dim EOHt, EOHt2, NeuHdt As Integer
@@ -871,7 +872,7 @@ WVt1:   Return ""
             Eingabe = Eingabezahltolerant(Inhalt)
             If Eingabe = "" Then Return ""
             Stpi = Vali(Eingabe)
-            If Stpi > 0 Or Stpi < 10000 Then EBLz(Zlnr) = Stpi
+            If Stpi >= 0 And Stpi <= 10000 Then EBLz(Zlnr) = Stpi
             Return ""                     ' Eingabebw   Laufzeit
         End If
         If Bschrbng = "Zins" Then
@@ -879,7 +880,7 @@ WVt1:   Return ""
             Eingabe = Eingabezahltolerant(Inhalt)
             If Eingabe = "" Then Return ""
             Stpf = Vals(Eingabe)
-            If Stpf > 0.0# Or Stpf < 100.0# Then EBzins(Zlnr) = Stpf
+            If Stpf >= 0.0# And Stpf < 100.0# Then EBzins(Zlnr) = Stpf
             Return ""                   'Eingabebw   Zins
         End If
         Return ""
