@@ -350,7 +350,8 @@ Public Class FSIAnalyse
         Atxt = Txta.TSA_20
         lrm = "l"c
         Zafld(xst + 120, yst + 65, Typ, Atxt, lrm, i, e)
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xst + 30, yst + 90, xst + 485, yst + 90)
+        Dim hbp As New Pen(Hblau1, 1)
+        e.Graphics.DrawLine(hbp, xst + 30, yst + 90, xst + 485, yst + 90)
 
         Typ = 1
         Schtp = Scht1a
@@ -359,7 +360,7 @@ Public Class FSIAnalyse
         Atxt = Txta.TSA_21
         lrm = "l"c
         Zafld(xst + 540, yst + 65, Typ, Atxt, lrm, i, e)
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xst + 500, yst + 90, xst + 662, yst + 90)
+        e.Graphics.DrawLine(hbp, xst + 500, yst + 90, xst + 662, yst + 90)
         Typ = 1
         Schtp = Scht1a
         Schf = Schf3a
@@ -367,7 +368,7 @@ Public Class FSIAnalyse
         Atxt = Txta.TSA_22
         lrm = "l"c
         Zafld(xst + 760, yst + 65, Typ, Atxt, lrm, i, e)
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xst + 677, yst + 90, xst + 926, yst + 90)
+        e.Graphics.DrawLine(hbp, xst + 677, yst + 90, xst + 926, yst + 90)
         Typ = 1
         Schtp = Scht1a
         Schf = Schf3a
@@ -375,7 +376,8 @@ Public Class FSIAnalyse
         Atxt = Txta.TSA_23
         lrm = "l"c
         Zafld(xst + 939, yst + 65, Typ, Atxt, lrm, i, e)
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xst + 941, yst + 90, xst + 984, yst + 90)
+        e.Graphics.DrawLine(hbp, xst + 941, yst + 90, xst + 984, yst + 90)
+        hbp.Dispose()
 
         Typ = 1
         Schtp = Scht1a
@@ -617,12 +619,16 @@ Public Class FSIAnalyse
             If Glvar.ETraa(i) = "a"c Then
                 If Glvar.ETraa(i) = "a"c And Glvar.GSeGtgai = "a"c And Oazg = "i"c Then
                     Grfb = Ausgabe.panfb(i)
-                    e.Graphics.FillRectangle(New SolidBrush(Grfb), 24, Poszei + yst - 3 + i * 25, 968, 25)
+                    Using rb As New SolidBrush(Grfb)
+                        e.Graphics.FillRectangle(rb, 24, Poszei + yst - 3 + i * 25, 968, 25)
+                    End Using
                 End If
                 ' The hovered row gets the GrRf fill, and its trade is written into the box below
                 ' the table, using Schf4a for SELL.
                 If Glvar.ETraa(i) = "a"c And Oazg = "a"c And i = Kzlr Then
-                    e.Graphics.FillRectangle(New SolidBrush(GrRf), 24, Poszei + yst - 3 + i * 25, 968, 25)
+                    Using rb As New SolidBrush(GrRf)
+                        e.Graphics.FillRectangle(rb, 24, Poszei + yst - 3 + i * 25, 968, 25)
+                    End Using
                     If Glvar.EObs(i) = "b"c Then
                         Zwrt = "  BUY   "
                     Else
@@ -745,8 +751,12 @@ Public Class FSIAnalyse
                 End If
                 Zafld(xst + 30 + 352, Poszei + yst + i * 25, Typ, Atxt, "r"c, i, e)
                 ' For the example with EKA 2: |1.00 / 2| = 0.50, then |1.00 / 0.50| = 2.00.
-                Zwsgl = CSng(Math.Abs(Zwsgl3 / Glvar.EKA(i)))
-                Zwsgl = CSng(Math.Abs(Zwsgl4 / Zwsgl))
+                If Glvar.EKA(i) <> 0 AndAlso Zwsgl3 <> 0 Then
+                    Zwsgl = CSng(Math.Abs(Zwsgl3 / Glvar.EKA(i)))
+                    Zwsgl = CSng(Math.Abs(Zwsgl4 / Zwsgl))
+                Else
+                    Zwsgl = 0
+                End If
                 Typ = 4
                 Atxt = Format(Zwsgl, "0.00")
                 TFHgf = Hgf1
@@ -936,24 +946,28 @@ Public Class FSIAnalyse
             ' 4 normal Beschriftung bei Laufzeitänderung
             wx = 309 'gegenüber Abl wx um 15 größer
             hy = 18
-            e.Graphics.FillRectangle(New SolidBrush(TFHgf), xst, yst, wx, hy)
-            ' Darker top and left lines with white bottom and right lines give the cell an inset
-            ' edge.
-            e.Graphics.DrawLine(New Pen(HoRa1, 1), xst, yst, xst + wx, yst)
-            e.Graphics.DrawLine(New Pen(VrRa1, 1), xst + wx, yst, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(HuRa1, 1), xst, yst + hy, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(VlRa1, 1), xst, yst, xst, yst + hy)
+            Using Hgb As New SolidBrush(TFHgf), PHo As New Pen(HoRa1, 1), PVr As New Pen(VrRa1, 1), PHu As New Pen(HuRa1, 1), PVl As New Pen(VlRa1, 1)
+                e.Graphics.FillRectangle(Hgb, xst, yst, wx, hy)
+                ' Darker top and left lines with white bottom and right lines give the cell an inset
+                ' edge.
+                e.Graphics.DrawLine(PHo, xst, yst, xst + wx, yst)
+                e.Graphics.DrawLine(PVr, xst + wx, yst, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PHu, xst, yst + hy, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PVl, xst, yst, xst, yst + hy)
+            End Using
             e.Graphics.DrawString(Atxt, Schtp, Schf, xst + 155, yst + 3, FormatLinksNN)
         End If
         If Typ = 3 Then
             ' 6 mit Raster kurz und 2 stellig
             wx = 73
             hy = 18
-            e.Graphics.FillRectangle(New SolidBrush(TFHgf), xst, yst, wx, hy)
-            e.Graphics.DrawLine(New Pen(HoRa1, 1), xst, yst, xst + wx, yst)
-            e.Graphics.DrawLine(New Pen(VrRa1, 1), xst + wx, yst, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(HuRa1, 1), xst, yst + hy, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(VlRa1, 1), xst, yst, xst, yst + hy)
+            Using Hgb As New SolidBrush(TFHgf), PHo As New Pen(HoRa1, 1), PVr As New Pen(VrRa1, 1), PHu As New Pen(HuRa1, 1), PVl As New Pen(VlRa1, 1)
+                e.Graphics.FillRectangle(Hgb, xst, yst, wx, hy)
+                e.Graphics.DrawLine(PHo, xst, yst, xst + wx, yst)
+                e.Graphics.DrawLine(PVr, xst + wx, yst, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PHu, xst, yst + hy, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PVl, xst, yst, xst, yst + hy)
+            End Using
             ' The placeholder is moved 25 units in from the right edge of the 73 wide cell, and by
             ' 10 in the 44 wide Typ 4 cell.
             If Atxt = "" Then
@@ -966,17 +980,20 @@ Public Class FSIAnalyse
             ' 6 mit Raster kurz und 3 stellig
             wx = 44
             hy = 18
-            e.Graphics.FillRectangle(New SolidBrush(TFHgf), xst, yst, wx, hy)
-            e.Graphics.DrawLine(New Pen(HoRa1, 1), xst, yst, xst + wx, yst)
-            e.Graphics.DrawLine(New Pen(VrRa1, 1), xst + wx, yst, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(HuRa1, 1), xst, yst + hy, xst + wx, yst + hy)
-            e.Graphics.DrawLine(New Pen(VlRa1, 1), xst, yst, xst, yst + hy)
+            Using Hgb As New SolidBrush(TFHgf), PHo As New Pen(HoRa1, 1), PVr As New Pen(VrRa1, 1), PHu As New Pen(HuRa1, 1), PVl As New Pen(VlRa1, 1)
+                e.Graphics.FillRectangle(Hgb, xst, yst, wx, hy)
+                e.Graphics.DrawLine(PHo, xst, yst, xst + wx, yst)
+                e.Graphics.DrawLine(PVr, xst + wx, yst, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PHu, xst, yst + hy, xst + wx, yst + hy)
+                e.Graphics.DrawLine(PVl, xst, yst, xst, yst + hy)
+            End Using
             If Atxt = "" Then
                 Atxt = "- - -"
                 chf = 10
             End If
             e.Graphics.DrawString(Atxt, Schtp, Schf, xst + wx - 1 - chf, yst + 3, FormatLinksNN)
         End If
+        FormatLinksNN.Dispose()
     End Sub
 
 End Class
