@@ -70,7 +70,7 @@ Public Class Form11
         Infotext = Txta.TE_10
         zs20 = Len(Infotext)
         zs = ""
-        zl = 1 : fi = 1
+        zl = 0 : fi = 1
         ' This copies the template. After each colon and its spaces, the template's own value is
         ' dropped and the matching file value is put in its place.
         Do
