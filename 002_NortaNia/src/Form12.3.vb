@@ -234,7 +234,6 @@ Partial Class Form12
         ' With more than one instance running, nothing starts, TUpd_70 is shown and Tplsch is set.
         ' In "x" mode this check repeats for each strategy.
         If HFStart.AnzlOTs() > 1 Then
-            Dim Fa22 As New Font("Arial", 10, FontStyle.Regular)
             UPDATEEND.ForeColor = VHrt1 : UPDATEEND.Text = TUpd_70
             Tplsch = 1
             Exit Sub
