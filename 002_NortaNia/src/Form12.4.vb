@@ -182,7 +182,7 @@ Partial Public Class Form12
                                 '---------
 
                             End If
-                            If x = "10" Then
+                            If x = "10" AndAlso File.Exists(SAx) Then
                                 Dim Gdatei As String = My.Computer.FileSystem.ReadAllText(SAx)
 
                                 ' One Replace pass misses matches that share a semicolon.
@@ -352,7 +352,7 @@ Partial Public Class Form12
             iz = 1
             For i = 0 To Zcnt
                 If Trim(ArrKu(i)) <> "" Then
-                    If i > 0 Then
+                    If Pgsb1 <> "" Then
                         Pgsb1 = Pgsb1 & ";"
                     End If
                     ' Symbols are trimmed, upper-cased and joined with ";".
@@ -468,6 +468,10 @@ Partial Public Class Form12
         End While
         inStr1.Close()
         InFile.Close()
+        If InStr(InStr(X2t, ":") + 1, X2t, ":") = 0 Then
+            SWDld1(TV_15S, Tp_20)
+            VersVergl = "o" : Exit Function
+        End If
         Ink = 0
         ' Both version texts must hold two colons ahead of the version. The version starts at the
         ' first non-space after the second colon and ends at CR, LF, space or end of text.
@@ -497,6 +501,9 @@ Partial Public Class Form12
         End If
 
         'Die Versionszahl von GITHUB
+        If InStr(InStr(bx, ":") + 1, bx, ":") = 0 Then
+            VersVergl = "a" : Exit Function
+        End If
         Ink = 0
         Do
             Ink = Ink + 1
@@ -622,7 +629,7 @@ Partial Public Class Form12
             'hierhin kommt eine asynchrone Downloadfunktion (SWDld) mit ProgressPar 
             wrtdld = "g"c                                               'Programmstatus "Daten werden aus.Internet geladen" 
             AddHandler freadx.DownloadProgressChanged, AddressOf client_ProgressChanged     'ProgressChanged-Routine wird aufgerufen.
-            AddHandler freadx.DownloadDataCompleted, AddressOf client_DownloadDataCompleted 'DownloadCompleted-Routine wird aufgerufen.
+            AddHandler freadx.DownloadFileCompleted, AddressOf client_DownloadFileCompleted 'DownloadCompleted-Routine wird aufgerufen.
             ' The counters are reset before every start so the stall check does not compare
             ' against the previous file.
             bytesIn = 0
@@ -655,6 +662,8 @@ Partial Public Class Form12
             'is wrtdld = "t" if internetconnection is broken
             'is wrtdld = "s" if download is successful completed
             TimerInt.Stop()
+            RemoveHandler freadx.DownloadProgressChanged, AddressOf client_ProgressChanged
+            RemoveHandler freadx.DownloadFileCompleted, AddressOf client_DownloadFileCompleted
             '--------------
             CopyProhibir(Ladr)
             DbIndizierung.Indizieren(Ladr)
@@ -675,6 +684,7 @@ Partial Public Class Form12
             Dim percentage As Long = (bytesIn * 100) \ totalbytes          '
             ProgressBar1.Value = Integer.Parse(Math.Truncate(percentage).ToString)
         Else
+            totalbytes = 0
             ProgressBar1.Value = 0
         End If
 
@@ -687,6 +697,11 @@ Partial Public Class Form12
     Public Sub client_DownloadDataCompleted(ByVal sender As Object,
                    ByVal e As System.Net.DownloadDataCompletedEventArgs)
         wrtdld = "s"c                                                'wrtdld = "s" bedeutet: Download beendet 
+    End Sub
+
+    Private Sub client_DownloadFileCompleted(ByVal sender As Object,
+                   ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        wrtdld = "s"c                                                'wrtdld = "s" bedeutet: Download beendet
     End Sub
 
     Private Sub TimerInt_Tick(sender As Object, e As EventArgs) Handles TimerInt.Tick
