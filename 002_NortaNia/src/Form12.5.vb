@@ -446,8 +446,8 @@ Partial Public Class Form12
 
         Dim Max_Anz As Integer = Dateien.Length - 1
 
-        ' A folder with fewer than two files gives empty entries.
-        If Max_Anz <= 0 Then Return Reg
+        ' An empty folder gives empty entries.
+        If Max_Anz < 0 Then Return Reg
 
         Dim CZ As String = ""
 
