@@ -126,7 +126,9 @@ Public Class Form4A
         xst = 11 : yst = 455
         ' The line runs from 11 to 298, which covers the four 60-wide columns starting at 10, 86,
         ' 162 and 238.
-        es.Graphics.DrawLine(New Pen(Sbfirebr, 1), xst, yst, xst + 287, yst)
+        Using linePen As New Pen(Sbfirebr, 1)
+            es.Graphics.DrawLine(linePen, xst, yst, xst + 287, yst)
+        End Using
 
         xst = 15 : yst = 458 : Typ = 4 : Atxt = TVoa_2
         Call Zafld1(xst, yst, Typ, Atxt, es)
@@ -149,13 +151,16 @@ Public Class Form4A
             e.Graphics.DrawString(Atxt, Scht1a, Schf2a, xst + w - 2 - (w1 * 6), yst + 2)
         ElseIf Typ = 3 Then
             w = 60 : hm = 18
-            e.Graphics.FillRectangle(New SolidBrush(Hgf1), xst, yst, w, hm)
-            ' The top and left edges are grey and the bottom and right edges are white, which
-            ' gives the box a sunken look.
-            e.Graphics.DrawLine(New Pen(HoRa1, 1), xst, yst, xst + w, yst)
-            e.Graphics.DrawLine(New Pen(VrRa1, 1), xst + w, yst, xst + w, yst + hm)
-            e.Graphics.DrawLine(New Pen(HuRa1, 1), xst, yst + hm, xst + w, yst + hm)
-            e.Graphics.DrawLine(New Pen(VlRa1, 1), xst, yst, xst, yst + hm)
+            Using boxBrush As New SolidBrush(Hgf1), penO As New Pen(HoRa1, 1), penR As New Pen(VrRa1, 1),
+                  penU As New Pen(HuRa1, 1), penL As New Pen(VlRa1, 1)
+                e.Graphics.FillRectangle(boxBrush, xst, yst, w, hm)
+                ' The top and left edges are grey and the bottom and right edges are white, which
+                ' gives the box a sunken look.
+                e.Graphics.DrawLine(penO, xst, yst, xst + w, yst)
+                e.Graphics.DrawLine(penR, xst + w, yst, xst + w, yst + hm)
+                e.Graphics.DrawLine(penU, xst, yst + hm, xst + w, yst + hm)
+                e.Graphics.DrawLine(penL, xst, yst, xst, yst + hm)
+            End Using
             ' Text is right-aligned by assuming 6 pixels per character: x = xst + 58 - len * 6.
             ' For example, "12.5 % " (7 characters) starts at xst + 16.
             e.Graphics.DrawString(Atxt, Scht1a, Schf3a, xst + w - 2 - (w1 * 6), yst + 3)
