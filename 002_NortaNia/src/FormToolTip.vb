@@ -61,6 +61,8 @@ Public Class FormToolTip
         ' per character. For example, 20 characters give xh = 10 and start at x = 30.
         Dim xh As Integer = Len(TAsgbtxt) \ 2
         e.Graphics.DrawString(TAsgbtxt, fnt, txb, 80 - xh * 5, 1)
+        txb.Dispose()
+        fnt.Dispose()
     End Sub
     ''' <summary>
     ''' The first Show can place the form by its start position, so Load reapplies the coordinates
