@@ -59,6 +59,7 @@ Public Class FormToolTipAusw
         ' character widths.
         sf.Alignment = StringAlignment.Center
         e.Graphics.DrawString(TAsgbtxt, fnt, txb, 80, 1, sf)
+        fnt.Dispose() : txb.Dispose() : sf.Dispose()
     End Sub
     Private Sub FormToolTipAusw_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Left = Ftx
