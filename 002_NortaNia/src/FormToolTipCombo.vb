@@ -95,6 +95,8 @@ Public Class FormToolTipCombo
         ' 5.5, which rounds to 6, so x = 80 - 30 = 50.
         Dim drawLen As Integer = Len(TAsgbtxt) / 2
         e.Graphics.DrawString(TAsgbtxt, drawFont, drawBrush, 80 - (drawLen * 5), 1)
+        drawBrush.Dispose()
+        drawFont.Dispose()
 
     End Sub
 
