@@ -95,6 +95,9 @@ Public Class FormToolTipGSentw
 
         ' x 80 is the middle of the 160 px client width, and the alignment centres the text on it.
         e.Graphics.DrawString(TAsgbtxt, drawFont, drawBrush, 80, 1, drawFormat)
+        drawFormat.Dispose()
+        drawBrush.Dispose()
+        drawFont.Dispose()
 
     End Sub
 
