@@ -67,6 +67,8 @@ Public Class FormToolTipSmd
         ' give TxtB 10 and x 42.
         Dim TxtB As Integer = CInt(Len(TAsgbtxt) / 2)
         e.Graphics.DrawString(TAsgbtxt, myFxt, myNbPs, 87 - (TxtB * 4.5), 1)
+        myNbPs.Dispose()
+        myFxt.Dispose()
     End Sub
     Private Sub FormToolTipSmd_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Left = Ftx
