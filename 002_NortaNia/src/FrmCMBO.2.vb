@@ -169,14 +169,14 @@ Partial Public Class FrmCMBO
             helpPa = Split(CBaltStO, ";")
             If helpPa.Length < 16 Then Exit Sub
             For I1 = 1 To 16  'K_Ktrkte
-                If ETra(I1) = "a" Then CBoptF(I1).altStO = Vali(helpPa(I1))
+                If I1 < helpPa.Length AndAlso ETra(I1) = "a" Then CBoptF(I1).altStO = Vali(helpPa(I1))
             Next I1
         End If
         If CBaltStB <> "" Then
             helpPa = Split(CBaltStB, ";")
             If helpPa.Length < 2 Then Exit Sub
             For I1 = 1 To 2 'K_Basiswerte
-                If EBTra(I1) = "a" Then CBbswF(I1).altStB = Vali(helpPa(I1))
+                If I1 < helpPa.Length AndAlso EBTra(I1) = "a" Then CBbswF(I1).altStB = Vali(helpPa(I1))
             Next I1
         End If
     End Sub 'KtrktAnzLes
