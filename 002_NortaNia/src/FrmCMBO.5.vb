@@ -373,6 +373,8 @@ Partial Public Class FrmCMBO
         End If
         If CocFl <> "o" Then
             CMBLtop.ForeColor = Vsf
+        Else
+            CMBLtop.ForeColor = Vfbr
         End If
 
         CMBLtSpK.Text = Txta.TCo_3
