@@ -103,7 +103,6 @@ Partial Public Class FrmCMBO
                 Continue For
             End If
             Zn = OZ(OZnr).OZnr
-            System.Windows.Forms.Application.DoEvents()
             '+++++++++++++++++++++++++++++++++++++++
             Dim OB As String = ""
             ' With CocFl "o" the stored side is shown; any other flag shows the opposite side.
@@ -268,13 +267,17 @@ Partial Public Class FrmCMBO
         brX = iR + spX
         ' Rows are 27 pixels apart; option rows start at y 3, underlying rows at y 500.
         brY = iZ + (Zn - 1) * 27
-        e.Graphics.FillRectangle(New SolidBrush(BHgFarbe), brX, brY, Br(Sp), bHe)
+        Using HgBrush As New SolidBrush(BHgFarbe)
+            e.Graphics.FillRectangle(HgBrush, brX, brY, Br(Sp), bHe)
+        End Using
         ' Darker top and left edges with white bottom and right edges give each field a sunken
         ' look.
-        e.Graphics.DrawLine(New Pen(LColor2, 1), brX, brY, brX + Br(Sp), brY)
-        e.Graphics.DrawLine(New Pen(UColor1, 1), brX + Br(Sp), brY, brX + Br(Sp), brY + bHe)
-        e.Graphics.DrawLine(New Pen(LColor1, 1), brX, brY + bHe, brX + Br(Sp), brY + bHe)
-        e.Graphics.DrawLine(New Pen(UColor2, 1), brX, brY, brX, brY + bHe)
+        Using PenL2 As New Pen(LColor2, 1), PenU1 As New Pen(UColor1, 1), PenL1 As New Pen(LColor1, 1), PenU2 As New Pen(UColor2, 1)
+            e.Graphics.DrawLine(PenL2, brX, brY, brX + Br(Sp), brY)
+            e.Graphics.DrawLine(PenU1, brX + Br(Sp), brY, brX + Br(Sp), brY + bHe)
+            e.Graphics.DrawLine(PenL1, brX, brY + bHe, brX + Br(Sp), brY + bHe)
+            e.Graphics.DrawLine(PenU2, brX, brY, brX, brY + bHe)
+        End Using
         Dim brX1 As Integer = brX 'links
         Dim sf As New System.Drawing.StringFormat
         ' Column 1, the side letter, is centred; all other columns are right-aligned to the
@@ -287,6 +290,10 @@ Partial Public Class FrmCMBO
             brX1 = brX + Br(Sp) + 1                'rechts
         End If
         e.Graphics.DrawString(Text, fnt1, SolidBrush1, brX1, brY + 1, sf)
+        sf.Dispose()
+        SolidBrush1.Dispose()
+        SolidBrush2.Dispose()
+        fnt1.Dispose()
     End Sub
 
     Private Function ZlFt(ByVal Zl As Single) As String
