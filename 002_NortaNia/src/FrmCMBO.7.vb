@@ -42,6 +42,7 @@ Partial Public Class FrmCMBO
                 End If
             Next i
         Catch ex As Exception
+            If File.Exists(LadSpeich) Then Msgbtxt = ex.Message : StepMsg.StepMsgT()
 
         End Try
     End Sub
