@@ -1,5 +1,6 @@
 Partial Public Class GSentw
     Inherits System.Windows.Forms.Form
+    Private GrFldGrf As Graphics
 
     '##################################################################################################
     Private Sub GSentw_SizeChanged(sender As Object, e As System.EventArgs) Handles Me.SizeChanged
@@ -80,7 +81,7 @@ Partial Public Class GSentw
         Dim Eu4a As Integer
         Dim Eu6a As Integer
         Eu4a = CInt(123 * Glvar.DPISkF)
-        Eu6a = CInt((GP9S1.Location.X + GP9S1.Width + 2) * Glvar.DPISkF)
+        Eu6a = GP9S1.Location.X + GP9S1.Width + CInt(2 * Glvar.DPISkF)
         LactC.Location = New Point(Eu6a, Eu4a)
 
         GrFld.AutoSize = False
@@ -107,7 +108,10 @@ Partial Public Class GSentw
         GSentwG.Gzrly = CSng(GSentwG.GFHoy / 484)
         '-----------------Instanzierung-------------------
         BCcw = BufferedGraphicsManager.Current
-        MBfw = BCcw.Allocate(GrFld.CreateGraphics(), GrFld.ClientRectangle)
+        If MBfw IsNot Nothing Then MBfw.Dispose()
+        If GrFldGrf IsNot Nothing Then GrFldGrf.Dispose()
+        GrFldGrf = GrFld.CreateGraphics()
+        MBfw = BCcw.Allocate(GrFldGrf, GrFld.ClientRectangle)
     End Sub
     Private Sub GrAutorefresh_Tick(sender As Object, e As System.EventArgs) Handles GrAutorefresh.Tick
         If Glvar.Grakti <> "a" Then
