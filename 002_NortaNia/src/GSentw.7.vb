@@ -62,7 +62,6 @@ Partial Public Class GSentw
         If name = "GP9BLVf" And Glvar.GAVf = "e" Then
             GoTo einega
         End If
-einega:
         ' Only the button of a pair that is not selected gets the hover image. GP9BLE and GP9BEVf
         ' show their tooltip in either state.
         If name = "GP9BLE" And Glvar.GP9BFlLE = "i" Then
@@ -85,6 +84,7 @@ einega:
             FormToolTipGSentw.TTa(GSeP9.Location + GP9BLE.Location, 56)
         End If
         If name = "GP9BEVf" And Glvar.GP9BFlEVf = "a" Then FormToolTipGSentw.TTa(GSeP9.Location + GP9BEVf.Location, 58)
+einega:
     End Sub
     Private Sub GP9BLEz_MouseLeave(sender As Object, e As EventArgs) Handles GP9BLE.MouseLeave, GP9BEE.MouseLeave, GP9BLVf.MouseLeave, GP9BEVf.MouseLeave
         FormToolTipGSentw.FormToolTipCl()
