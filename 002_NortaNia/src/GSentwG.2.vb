@@ -63,6 +63,7 @@ Partial Module GSentwG
             Dim deigr As Graphics = GSentw.MBfw.Graphics
             deigr.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             Dim clntRect As Rectangle = GSentw.GrFld.ClientRectangle
+            If clntRect.Width <= 0 Or clntRect.Height <= 0 Then Glvar.Grakti = "i" : Exit Sub
             Dim linGrBrsEvs As New Drawing2D.LinearGradientBrush(clntRect, OFvs, UFvs, Drawing2D.LinearGradientMode.Vertical)
             Dim linGrBrsE As New Drawing2D.LinearGradientBrush(clntRect, OFv, UFv, Drawing2D.LinearGradientMode.Vertical)
             If Glvar.GP4linai = "i" Then
@@ -70,6 +71,7 @@ Partial Module GSentwG
             Else
                 deigr.FillRectangle(linGrBrsE, clntRect)
             End If
+            linGrBrsEvs.Dispose() : linGrBrsE.Dispose()
             ' The plot fill is one pixel larger on each side so it covers the frame lines.
             clntRect = New Rectangle(GFlx - 1, GFoy - 1, GFBrx + 1, GFHoy + 1)
             Dim linGrBrsFvs As New Drawing2D.LinearGradientBrush(clntRect, OFv1s, UFv1s, Drawing2D.LinearGradientMode.Vertical)
@@ -79,19 +81,21 @@ Partial Module GSentwG
             Else
                 deigr.FillRectangle(linGrBrsF, clntRect)
             End If
+            linGrBrsFvs.Dispose() : linGrBrsF.Dispose()
+            Dim rahmstift As Pen
             If Glvar.GP4linai = "i" Then
-                deigr.DrawLine(New Pen(Rhoi, 1), GFlx - 1, GFoy - 1, GFrx + 1, GFoy - 1) ' waagre o gr
-                deigr.DrawLine(New Pen(Rhui, 1), GFlx - 1, GFuy + 1, GFrx + 1, GFuy + 1) ' waagre u gr
-                deigr.DrawLine(New Pen(Rvli, 1), GFlx - 1, GFoy - 1, GFlx - 1, GFuy + 1) ' senkrechte l
-                deigr.DrawLine(New Pen(Rvri, 1), GFrx + 1, GFoy - 1, GFrx + 1, GFuy + 1) ' senkrechte r
+                rahmstift = New Pen(Rhoi, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFoy - 1, GFrx + 1, GFoy - 1) : rahmstift.Dispose() ' waagre o gr
+                rahmstift = New Pen(Rhui, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFuy + 1, GFrx + 1, GFuy + 1) : rahmstift.Dispose() ' waagre u gr
+                rahmstift = New Pen(Rvli, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFoy - 1, GFlx - 1, GFuy + 1) : rahmstift.Dispose() ' senkrechte l
+                rahmstift = New Pen(Rvri, 1) : deigr.DrawLine(rahmstift, GFrx + 1, GFoy - 1, GFrx + 1, GFuy + 1) : rahmstift.Dispose() ' senkrechte r
             Else
-                deigr.DrawLine(New Pen(Rhois, 1), GFlx - 1, GFoy - 1, GFrx + 1, GFoy - 1) ' waagre o gr
+                rahmstift = New Pen(Rhois, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFoy - 1, GFrx + 1, GFoy - 1) : rahmstift.Dispose() ' waagre o gr
                 ' Outside "i" mode, the 4-pixel lines below and right of the frame form a shadow.
-                deigr.DrawLine(New Pen(Rhuas, 4), GFlx + 4, GFuy + 2, GFrx + 2, GFuy + 2) ' waagre u gr
-                deigr.DrawLine(New Pen(Rhuis, 1), GFlx - 1, GFuy + 1, GFrx + 1, GFuy + 1) ' waagre u gr
-                deigr.DrawLine(New Pen(Rvlis, 1), GFlx - 1, GFoy - 1, GFlx - 1, GFuy + 1) ' senkrechte l
-                deigr.DrawLine(New Pen(Rvras, 4), GFrx + 2, GFoy + 4, GFrx + 2, GFuy + 4) ' senkrechte r
-                deigr.DrawLine(New Pen(Rvris, 1), GFrx + 1, GFoy - 1, GFrx + 1, GFuy + 1) ' senkrechte r
+                rahmstift = New Pen(Rhuas, 4) : deigr.DrawLine(rahmstift, GFlx + 4, GFuy + 2, GFrx + 2, GFuy + 2) : rahmstift.Dispose() ' waagre u gr
+                rahmstift = New Pen(Rhuis, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFuy + 1, GFrx + 1, GFuy + 1) : rahmstift.Dispose() ' waagre u gr
+                rahmstift = New Pen(Rvlis, 1) : deigr.DrawLine(rahmstift, GFlx - 1, GFoy - 1, GFlx - 1, GFuy + 1) : rahmstift.Dispose() ' senkrechte l
+                rahmstift = New Pen(Rvras, 4) : deigr.DrawLine(rahmstift, GFrx + 2, GFoy + 4, GFrx + 2, GFuy + 4) : rahmstift.Dispose() ' senkrechte r
+                rahmstift = New Pen(Rvris, 1) : deigr.DrawLine(rahmstift, GFrx + 1, GFoy - 1, GFrx + 1, GFuy + 1) : rahmstift.Dispose() ' senkrechte r
             End If
             '
             'X-Achse-----------------------------------------------'
@@ -1843,6 +1847,7 @@ Partial Module GSentwG
             ' Drawn on every redraw, so the notes stay visible even when the block above is
             ' skipped.
             deigr.DrawString(Glvar.BovVgDivT, sdtex, spamnafz, GFlx + 220, GFuy - 26, strfrmty)
+            sdtex.Dispose() : spamnafz.Dispose()
             'Rückprojektion
             If Glvar.GP4Fkai = "i" Then GrPrZtp(Glvar.GP9PD, 0)
             'aktualisieren
