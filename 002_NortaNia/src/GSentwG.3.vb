@@ -77,6 +77,9 @@ Partial Module GSentwG
             Dim X_Color As Color = Color.FromArgb(255, 255, 255)
             Dim X_brush As SolidBrush = New SolidBrush(X_Color)
             g.DrawString(EXAPIt, X_font, X_brush, GFrx - 173, GFoy + GFAstx, EXAPIfmt)
+            X_font.Dispose()
+            X_brush.Dispose()
+            EXAPIfmt.Dispose()
         End If
 
     End Sub
@@ -560,13 +563,13 @@ TestAstOben:
         If GP9BFlWb = "a" And GP4Fkai = "a" And Upkw(2) = 0 Then
             SSmFk = Upkw(0)
             Call GSentwS.Wbfunktion(GP9PD, Upkw(0))
-        Else
+        ElseIf GP4Fkai <> "a" Or Upkw(2) <> 0 Then
             SSmFk = -1
         End If
         If GP9BFlVAR = "a" And GP4Fkai = "a" And Upkw(2) = 0 Then
             SSmFk = Upkw(0)
             Call GSentwS.VARFunktion(GP9PD, Upkw(0))
-        Else
+        ElseIf GP4Fkai <> "a" Or Upkw(2) <> 0 Then
             SSmFk = -1
         End If
         Dim vx As Int32, vy As Int32
