@@ -538,7 +538,7 @@ Partial Module GSentwG
                     Next
                     For n = 1 To 2
                         If EBTraax(n) = "a" Then
-                            fa = Format(EstepBBv(n) * (EstepKf * EstepKfm), "0.######")
+                            fa = Format(EstepBBv(n) / EstepKf * EstepKfm, "0.######")
                             Call Eingabe("B", n, "Kontraktwert", fa, "")
                         End If
                     Next
