@@ -238,7 +238,7 @@ Partial Module GSentwG
     Private FCStdmk As Color = Color.FromArgb(100, 42, 150)
     Private FSStdmk As New SolidBrush(FCStdmk)
     Private CStdmks As Color = Color.FromArgb(110, 60, 60, 60)
-    Private SStdmks As New Pen(CStdmk, 1)
+    Private SStdmks As New Pen(CStdmks, 1)
     Private FCStdmks As Color = Color.FromArgb(60, 60, 60)
     Private FSStdmks As New SolidBrush(FCStdmks)
 
