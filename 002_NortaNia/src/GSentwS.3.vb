@@ -213,7 +213,7 @@ Partial Module GSentwS
                             Rohb = Rohb + GrHeBPr(TrA)
                         End If
                     ElseIf EBTyp(TrA) = "F" Then
-                        If GP9PD >= EBHdt(TrA) Or GP9PD <= EBVT(TrA) Then
+                        If GP9PD >= EBHdt(TrA) Then
                             RndA = RndA + GrMHeBPr(TrA)
                             Rohb = Rohb + GrHeBPr(TrA)
                         End If
