@@ -112,7 +112,7 @@ aufrsrt:
         Glvar.GVtIVv = xdif
         ' IVATMS returns -1 on failure. The range check below replaces that with GP7IVEk, so the
         ' negative test only catches a negative GP7IVEk.
-        xVT = xVT + xdif
+        If xVT >= 0 Then xVT = xVT + xdif
         If xVT < 0.5 Or xVT > 500 Then xVT = Glvar.GP7IVEk
         If xVT < 0 Then GoTo aufErr
         vt = xVT / 16 * 0.01
@@ -424,7 +424,7 @@ aufErr:
         If Glvar.GP6Heai = "a" Then
             IVx = IVATMS(Prjd)
             Glvar.GVtIV = IVx
-            IVx = IVx + Vtd
+            If IVx >= 0 Then IVx = IVx + Vtd
             If IVx <= 0 Then Vtfunktion = "e" : Exit Function
         End If
 
@@ -524,7 +524,7 @@ Coolx:
         If Glvar.GXULVT(pa) <> 0 Then GoTo Coolx
         Glvar.GP9TSkf = ix2
 
-        If Glvar.GP9FlVTvr = "f" Then
+        If Glvar.GP9FlVTvr = "f" And Glvar.GP9TSkf > 0 Then
             Fkps = 100 / Glvar.GP9TSkf
             pa = 0
 Coolyz:
@@ -576,7 +576,7 @@ Coolxw:
         pa = pa + 1
         If Glvar.GXULVT(pa) <> 0 Then GoTo Coolxw
 
-        If Glvar.GP9FlVTvr = "f" Then
+        If Glvar.GP9FlVTvr = "f" And Glvar.GP9TSkf > 0 Then
             Dim Fkpsw As Single = 100 / Glvar.GP9TSkf
             pa = 0
 Coolyy:
