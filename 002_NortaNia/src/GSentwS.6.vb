@@ -580,9 +580,8 @@ Partial Module GSentwS
                 j = j + 1
             Loop Until j > 16
         Loop Until Glvar.GXUl(Syzr) = 0
-        Dim ske As Char
+        Dim ske As Char = Glvar.GP4Skeai
         If ske <> "a" Then
-            ske = Glvar.GP4Skeai
             Dim TA(6) As Single
             Dim TAs(6) As Single
             TA(0) = 0
@@ -597,8 +596,8 @@ Partial Module GSentwS
             GYdu = GeYu
             GYdo = GeYo
             GYdsk = GeYSk
-            Call GeGraus()
         End If
+        Call GeGraus()
         GrArbitrageRT = "o"
     End Function
     
