@@ -581,7 +581,7 @@ Partial Module GSentwS
         'Ohne daktive Position: Underlying und wi-Planung activ, Ausgabe mit Y-diff Buy/Sell/VK?
         If ActiveOpt() = 0 Then
             ' Without active options only the underlying's delta is shown in each selected part.
-            ' Dazu then stays 0 unless GP9FlSM is "a".
+            ' Dazu counts the rows of the selected parts, as below.
             dgP = DeltaUnderl(GP9PD)
 
             If GP9FlSM = "a" Then
@@ -600,6 +600,9 @@ Partial Module GSentwS
 
                 'deltaPos - del-Underl
                 ipar(8) = dgP
+                ipar(7) = 1
+                ipar(0) = 1
+                Dazu = Dazu + 5
 
             End If
 
@@ -607,6 +610,9 @@ Partial Module GSentwS
 
                 'deltaPos - del-Underl
                 ipar(13) = dgP
+                ipar(12) = 1
+                ipar(0) = 1
+                Dazu = Dazu + 3
 
             End If
 
@@ -614,6 +620,9 @@ Partial Module GSentwS
             'API Vorg.Bestdg
             If EXAPIVdG = "a"c Then
                 ipar(16) = dgP
+                ipar(15) = 1
+                ipar(0) = 1
+                Dazu = Dazu + 3
             End If
 
 
@@ -799,7 +808,7 @@ EZPosges5:
 
                 '=================================================================
                 ' Underl.Veraenderung simulieren
-                dgH = dgH + DeltaUnderl(EZ.Prjd)
+                dgH = dgH + DeltaUnderl(GP9PD)
 
 
                 '=================================================================
