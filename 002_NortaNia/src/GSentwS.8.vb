@@ -144,9 +144,8 @@ Partial Module GSentwS
                     End If
                 End If
             Next
-            ' The API branch reads the underlying delta at GrAPIO.Prjd from the last position in
-            ' the loop, not at PrDt.
-            Delta = Delta + DeltaUnderl(GrAPIO.Prjd)
+            ' The API branch reads the underlying delta at PrDt, like the other price sources.
+            Delta = Delta + DeltaUnderl(PrDt)
         End If
 
         ' The hedge excess is added whatever the price source. If GP9FlMoHi is none of M, H or A,
