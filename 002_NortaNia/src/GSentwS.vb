@@ -139,7 +139,7 @@ Partial Module GSentwS
             End If
         Loop Until htz1 > GeXo Or z >= GXmx - 1
         ' Zero is the end marker: every later scan of GXUl stops at its first 0 entry.
-        GXUl(GXmx) = 0
+        GXUl(z) = 0
         zex = 0
         Do
             GrTxtm(zex) = 0
