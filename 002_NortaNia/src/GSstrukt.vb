@@ -149,6 +149,7 @@ Module GSstrukt
         Dim Stks(1000) As Single
         Dim OPr(1000) As Single
         Dim IDiv(1000) As Single
+        Dim IV(1000) As Single
         Dim IdCtr(1000) As String
         Dim Vrfs(60) As Integer
         With OpzinStrukterw
@@ -178,7 +179,7 @@ Module GSstrukt
             .IdCtrz = EIdCtr(z)
             .IVa = "i"
             .IVg = "i"
-            .IV = IDiv
+            .IV = IV
             .KuIVa = "i"
             .KuIVB = 0
             .Vrfa = "i"
@@ -389,7 +390,7 @@ Module GSstrukt
                 iv(i + 3) = iv(i + 2) + y
                 ' Strikes are floored at 0.1 and IVs at 1, so the extrapolated points never go to
                 ' zero or below.
-                For n = 0 To i2 + 2
+                For n = 0 To i + 3
                     If st(n) <= 0.1 Then st(n) = 0.1
                     If iv(n) < 1 Then iv(n) = 1
                 Next n
@@ -425,7 +426,7 @@ Module GSstrukt
                         b(4) = iv(wb + 2)
                         iv(wb) = SmKintp(a, b, st(wb))
                         wb = wb + 1
-                    Loop Until op.Stks(wb) = 0 Or wb > 990
+                    Loop Until op.Stks(wb - 2) = 0 Or wb > 990
                     wb = wb - 1
                     Do
                         a(1) = st(wb - 2)
@@ -480,14 +481,14 @@ Module GSstrukt
                     wb = wb + 1
                 Loop Until op.Stks(wb) = 0 Or op.Stks(wb) >= uk
                 If uk < op.Stks(0) Then
-                    sv2 = y(0)
+                    sv2 = op.IV(0)
                 ElseIf op.Stks(0) < 0.11 And uk < op.Stks(1) Then
-                    sv2 = y(1)
+                    sv2 = op.IV(1)
                 Else
                     If wb = 0 Then
                         wb = 1
                     Else
-                        If wb > i2v - 2 Then : wb = wb - 1 : End If
+                        If wb > i2v - 2 Then : wb = i2v - 2 : End If
                         If op.Stks(wb) = 0 Then : wb = wb - 3 : End If
                     End If
                     x(1) = op.Stks(wb - 1)
@@ -499,7 +500,7 @@ Module GSstrukt
                         sv2 = y(1)
                     ElseIf uk > x(4) Then
                         uk = x(4)
-                        sv2 = y(4)
+                        sv2 = op.IV(wb + 2)
                     Else
                         y(1) = op.IV(wb - 1)
                         y(2) = op.IV(wb)
