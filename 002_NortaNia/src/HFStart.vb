@@ -1197,7 +1197,7 @@ Public Class HFStart
                 If bez >= 61 And Mid(QVek(50), 1, 24) = "A77BJ9KLTH2UV4(Z1SQ32WD4" Then
                     Try
                         For i As Integer = 0 To 10
-                            Dim wert As String = Mid(QVek(50 + i), 25, 50)
+                            Dim wert As String = Mid(QVek(50 + i), 25)
                             Dim vala() As String = Split(wert, ";")
                             If vala(0) <> "" Then F12UPF(i).UN = vala(0)
                             If vala(1) <> "" Then F12UPF(i).PW = vala(1)
@@ -2348,7 +2348,9 @@ Reins:                 'noch breiter zu füllen
 
     Private Sub DIPFktBerechnen()
         Try
-            Dim YAchsEnt As Single = Me.CreateGraphics.DpiX
+            Dim grDpi As Graphics = Me.CreateGraphics
+            Dim YAchsEnt As Single = grDpi.DpiX
+            grDpi.Dispose()
             If YAchsEnt < 20 Or YAchsEnt > 500 Then
                 DPISkF = 1.0
                 Exit Sub
