@@ -105,10 +105,10 @@ Module IORtn
                     Exit Function
                 End If
             Next
+            GMold(DatS1e + 1) = Dbxf.GesMrktLad(EFxq, EBrse, XHdt, EISIN, RegKfA)
+            Call CopySchutz(GMold(DatS1e + 1))
+            DatS1(DatS1e + 1) = Ghdtx
             DatS1e = DatS1e + 1
-            GMold(DatS1e) = Dbxf.GesMrktLad(EFxq, EBrse, XHdt, EISIN, RegKfA)
-            Call CopySchutz(GMold(DatS1e))
-            DatS1(DatS1e) = Ghdtx
             EFxqo = EFxq
             EBrseo = EBrse
             XHdto = XHdt
@@ -1250,9 +1250,9 @@ F23a:       Call EztaTstaCL()
             PfadK(0) = Name
             PfadK(1) = Pfad
         Catch ex As Exception
-            ' A path that Path rejects yields BPfadsp and "$last.txt" instead.
-            PfadK(0) = BPfadsp
-            PfadK(1) = "$last.txt"
+            ' A path that Path rejects yields "$last.txt" and BPfadsp instead.
+            PfadK(0) = "$last.txt"
+            PfadK(1) = BPfadsp
         End Try
         TrPfDtn = PfadK
         Exit Function
@@ -1289,7 +1289,7 @@ F23a:       Call EztaTstaCL()
         rqstStrm.Write(Rundd, 0, Rundd.Length)  'Datei an Server senden
         rqstStrm.Write(footr, 0, footr.Length)
         rqstStrm.Close() 'Upload und Verbindung schliessen
-        request.Abort()
+        request.GetResponse().Close()
         rqstStrm.Dispose()
     End Sub
     ''' <summary>
@@ -1475,7 +1475,7 @@ F23a:       Call EztaTstaCL()
         monat = Vali(Mid(sts, 5, 2))
         tag = Vali(Mid(sts, 7, 2))
         Dim datum As New DateTime(jahr, monat, tag, 0, 0, 0)
-        nts = DateAdd("d", nT, datum)
+        nts = DateAdd("d", nT, datum).ToString("dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture)
         Dim tags As String
         ' The slices assume the date converts to text as dd.mm.yyyy.
         tags = Mid(nts, 7, 4) & Mid(nts, 4, 2) & Mid(nts, 1, 2)
@@ -1488,7 +1488,7 @@ F23a:       Call EztaTstaCL()
         'date of systemtime
         'Sub: Today
         '------------------------------
-        Dim HTge As String = Today
+        Dim HTge As String = Today.ToString("dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture)
         Dim Jahr, Ats, jahres As String
         ' Same dd.mm.yyyy text layout assumed for Today.
         Jahr = Mid(HTge, 7, 4)
@@ -2220,7 +2220,7 @@ F23a:       Call EztaTstaCL()
                 Exit For
             End If
         Next i
-        poss = i
+        poss = Math.Min(i, uU)
         ' With a gap of 2 at index 6 of 0..10, the step is 0.5, so the offsets are 2, 1.5, 1, 0.5
         ' and 0.
         IVddur = CIV(poss) - PIV(poss)
@@ -2273,7 +2273,7 @@ F23a:       Call EztaTstaCL()
                 Exit For
             End If
         Next i
-        poss = i
+        poss = Math.Min(i, uU)
         IVddur = CIV(poss) - PIV(poss)
         If PC = "P" Then
             If poss < uU Then
@@ -2975,6 +2975,10 @@ Fehler04:
         we(0) = -1
         Dim i, j As Integer
         G = GesMrktLadS(EFxq, EBrse, Trim(Hex(Hdt)), EISIN, RegKfA)
+        If G.iOpt Is Nothing Then
+            OptSer = we
+            Exit Function
+        End If
         Dim oa As Integer = -1
         ged = Trim(Hex(Vrf))
         Dim srt As Integer = G.iOpt.Length
