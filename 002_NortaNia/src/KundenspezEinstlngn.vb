@@ -112,9 +112,9 @@ Module KundenspezEinstlngn
                 i = InStr(s, ",,")
                 If i > 0 Then
                     Dim t2 As Single
-                    ' Only a value that ends in a comma within these four characters is read;
+                    ' Only a value that ends in a comma within these five characters is read;
                     ' anything else throws and falls back to the default.
-                    s = Mid(s, i + 2, 4)
+                    s = Mid(s, i + 2, 5)
                     i = InStr(s, ",")
                     t2 = Vals(Mid(s, 1, i - 1))
                     ' Values outside 50 to 1500 (both exclusive) are ignored, here and for the
