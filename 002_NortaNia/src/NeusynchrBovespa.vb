@@ -6,11 +6,25 @@ Module NeusynchrBovespa '22.09.19 Durch synchronem Optionspreis muss Endkurs erg
         Dim BUls(5) As Single '0 Fehler 1 Durchslf 2 Underl 3 Opt nur in Diagnosetbl. 4 Kurs 5 Endkurs
         BUls(0) = 0 : BUls(1) = 0 : BUls(2) = 0 : BUls(3) = 0
         '------------- Synchronisieren Underl ----------------------------
+        Dim sHdt = {EBHdt(0), EBHdt(1), EBHdt(2)}
+        Dim sKU = {EBKU(0), EBKU(1), EBKU(2)}
+        Dim sZins = {EBzins(0), EBzins(1), EBzins(2)}
+        Dim sLz = {EBLz(0), EBLz(1), EBLz(2)}
         Dim KsvMworg() As Single = UnderlSynchBov(HTNsy, 1)
         Dim i As Single
-        If KsvMworg(0) = 0 Then Return BUls
+        If KsvMworg(0) = 0 Then
+            For k = 1 To 2
+                EBHdt(k) = sHdt(k) : EBKU(k) = sKU(k) : EBzins(k) = sZins(k) : EBLz(k) = sLz(k)
+            Next k
+            Return BUls
+        End If
         Dim VerDiv() As Single = OptSynchBov(HTNsy) '--------- Optionen synchron machen ----------
-        If VerDiv(0) = 0 Then Return BUls
+        If VerDiv(0) = 0 Then
+            For k = 1 To 2
+                EBHdt(k) = sHdt(k) : EBKU(k) = sKU(k) : EBzins(k) = sZins(k) : EBLz(k) = sLz(k)
+            Next k
+            Return BUls
+        End If
         BUls(0) = 1 '---------- Zurückgeben Ergebnisse
         i = KsvMworg(1) : BUls(1) = i
         i = KsvMworg(2) : BUls(2) = i
@@ -74,7 +88,7 @@ Module NeusynchrBovespa '22.09.19 Durch synchronem Optionspreis muss Endkurs erg
         Dim StrPsd, StrPsu As String
         If Not EBTyp(iz) = "F" Then '------------- U-Schein oder NULL-OS Underlying bewerten -----------
             Dim AnzUs As Integer = EUbat.iOpt.Length - 1
-            If AnzUs <= 0 Then Return SLVgD
+            If AnzUs < 0 Then Return SLVgD
             ' Sentinel above any parsed expiry: if it is still unchanged after the loop, no option
             ' expiring on or after the target day exists.
             VaTxD = &H25001231
@@ -97,7 +111,7 @@ Module NeusynchrBovespa '22.09.19 Durch synchronem Optionspreis muss Endkurs erg
             PrsIdU = EUbat.iOpt(VhTxD).PId(vlo)
             ' Ids are compared on their first 12 characters, trimmed, on both days.
             PrsIdU = Trim(Mid(PrsIdU, 1, 12)) : If PrsIdU = "" Then Return SLVgD
-            AnzUs = cbat.iOpt.Length - 1 : If AnzUs <= 0 Then Return SLVgD
+            AnzUs = cbat.iOpt.Length - 1 : If AnzUs < 0 Then Return SLVgD
             StrPsd = ""
             For iu = 0 To AnzUs
                 AnzUs = cbat.iOpt(iu).Str.Length - 1
@@ -307,6 +321,7 @@ Module NeusynchrBovespa '22.09.19 Durch synchronem Optionspreis muss Endkurs erg
                 Ustr = GE.iOpt(i).Vrf
                 If Vali("&H" & Ustr) >= aktDt Then
                     Uhoch = GE.iOpt(i).Str.Length
+                    If Uhoch <= 0 Then Return BovVgD
                     ' Middle strike by Length \ 2, for example index 2 for both 4 and 5 strikes.
                     Uhoch = Uhoch \ 2
                     Ustrike = Vals(GE.iOpt(i).Str(Uhoch))
