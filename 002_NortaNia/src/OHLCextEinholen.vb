@@ -271,7 +271,7 @@ Module OHLCextEinholen
         If Symb = "SOX" Then Erg = "^" & Symb
         If Symb = "SPESG" Then Erg = "^SPESG"
         If Symb = "SPIKE" Then Erg = "^" & Symb
-        If Symb = "UKXM" Then Erg = "UKXM.L" & Symb
+        If Symb = "UKXM" Then Erg = "UKXM.L"
         If Symb = "UTY" Then Erg = "^" & Symb
         If Symb = "XAU" Then Erg = "^" & Symb
         If Symb = "XDA" Then Erg = "^" & Symb
@@ -390,6 +390,7 @@ Module OHLCextEinholen
         Else
             Return 1.0#
         End If
+        If Z3 <= 0 Then Return 1.0#
         Return Z3
 
     End Function
