@@ -645,7 +645,8 @@ Public Class Registrierung
                 End If
             Next
         Catch ie As Exception
-
+            Glvar.Msgbtxt = ie.Message
+            StepMsg.StepMsgT()
         End Try
     End Sub
 
