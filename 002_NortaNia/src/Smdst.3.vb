@@ -1,6 +1,9 @@
 Partial Public Class Smdst
     Inherits System.Windows.Forms.Form
 
+    Private grAusgabe As Graphics
+    Private grABC As Graphics
+
     Private Sub Smdst_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Zllbl.Text = AnzOTs
         Text = AnzOTs & "  " & Text
@@ -17,12 +20,14 @@ Partial Public Class Smdst
 
         ' double buff.
         BCc = BufferedGraphicsManager.Current
-        MBf = BCc.Allocate(paAusgabe.CreateGraphics, paAusgabe.ClientRectangle)
+        grAusgabe = paAusgabe.CreateGraphics
+        MBf = BCc.Allocate(grAusgabe, paAusgabe.ClientRectangle)
         MBf.Graphics.PageScale = DPISkF
         MBf.Graphics.PageUnit = GraphicsUnit.Pixel
 
         BCcx = BufferedGraphicsManager.Current
-        MBfx = BCcx.Allocate(SmABCaus.CreateGraphics, SmABCaus.ClientRectangle)
+        grABC = SmABCaus.CreateGraphics
+        MBfx = BCcx.Allocate(grABC, SmABCaus.ClientRectangle)
 
         ' Only the first opening places the form 40/20 from the main window; later ones reuse the
         ' stored position.
@@ -103,6 +108,7 @@ Partial Public Class Smdst
         If EkOa = "e" Then        ' Programmende wurde beschlossen
 
             Close()
+            Exit Sub
         End If
 
         If GrSmARef = 0 Then Exit Sub
@@ -145,5 +151,10 @@ Partial Public Class Smdst
 
         If GSentwFl = "n" Then GrSmARef = 0
         SmAutorefresh.Start()
+    End Sub
+
+    Private Sub Smdst_GrafikFreigeben(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If grAusgabe IsNot Nothing Then grAusgabe.Dispose()
+        If grABC IsNot Nothing Then grABC.Dispose()
     End Sub
 End Class
