@@ -178,7 +178,7 @@ Partial Public Class Smdst
 		ESmpkr -= 0.1
 		' The arrow never produces zero or a negative value. Example: 0.05 minus 0.1 becomes
 		' 0.0001. Typed input also requires a value above 0.
-		If ESmpkr < 0 Then ESmpkr = 0.0001
+		If ESmpkr <= 0 Then ESmpkr = 0.0001
 		If ESmSkOV = ESmSlOV Then ESmplr = ESmpkr
 		Smersthlp()
 		Grag()
@@ -225,7 +225,7 @@ Partial Public Class Smdst
 
 	Private Sub Smplrd_Click(sender As Object, e As EventArgs) Handles Smplrd.Click
 		ESmplr -= 0.1
-		If ESmplr < 0 Then ESmplr = 0.0001
+		If ESmplr <= 0 Then ESmplr = 0.0001
 		If ESmSkOV = ESmSlOV Then ESmpkr = ESmplr
 		Smersthlp()
 		Grag()
