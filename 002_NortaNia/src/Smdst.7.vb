@@ -38,6 +38,7 @@ Partial Public Class Smdst
                          End If
                          If y3 < MMin Then MMin = y3
                          If MMin < WwMin Then WwMin = MMin
+                         j = 1
                      End If
                      k = k + 1
                 Loop Until ESmStA(i, k) = 0
@@ -88,11 +89,13 @@ Partial Public Class Smdst
 
         ' After the zoom, the Y window keeps its new height but moves so its lower edge sits 10 %
         ' of that height below the lowest value in the X window. If no selected point lies between
-        ' ZlX and ZrX, WwMin stays at 1000000 and the window moves there.
+        ' ZlX and ZrX, the Y window stays where the zoom step put it.
         FX = ZoY - ZuY
         y1 = FX / 10
-        ZuY = WwMin - y1
-        ZoY = ZuY + FX
+        If j = 1 Then
+            ZuY = WwMin - y1
+            ZoY = ZuY + FX
+        End If
 
         VDMChartf()
 
