@@ -419,6 +419,7 @@ VD2:                Select Case j
                     ' The curve ends at the first x below the end mark or after 990 segments,
                     ' whichever comes first.
                     If Not (lpbr < Gpl1 Or wij >= 990) Then GoTo VD2
+                    penPen.Dispose() : penPen3.Dispose() : penPen2.Dispose() : penPenS.Dispose()
                 End If
                 lk = lk + 1
                 If lk <= 16 Then GoTo CL1
@@ -498,6 +499,7 @@ VD2:                Select Case j
                 grafics.FillRectangle(LZZbr, Zbaxst, Zbayst, Zbaxl, Zbayl)
                 Dim LZR As Color = Color.FromArgb(255, 0, 0) : Dim penZA As Pen = New Pen(LZR, 1)
                 grafics.DrawRectangle(penZA, Zbaxst, Zbayst, Zbaxl, Zbayl)
+                LZZbr.Dispose() : penZA.Dispose()
             End If
 
             If Glvar.ESmFk = "a" And (Zoomf = 0 Or Zoomf = 3) Then
@@ -524,6 +526,7 @@ VD2:                Select Case j
                     If FkXWerte > CFd(6) And FkXWerte < CFd(7) Then
                         mousex = CInt(Mapx + ((FkXWerte - CFd(6)) * lfaktx))
                     Else
+                        LpbFr.Dispose() : penFk.Dispose() : FFL.Dispose() : LeBrush.Dispose() : pFcP.Dispose()
                         GoTo FktAus
                     End If
                 End If
@@ -591,6 +594,7 @@ VD2:                Select Case j
                     grafics.DrawLine(pFcP, mousex, VCuy, mousex, VCoy + 1)
                     grafics.DrawLine(pFcP, Mapx, mousey, Mapw, mousey)
                 End If
+                LpbFr.Dispose() : penFk.Dispose() : FFL.Dispose() : LeBrush.Dispose() : pFcP.Dispose()
             End If
 
 ' Reached on both paths, so the buffer is always rendered and Grakt reset.
@@ -598,6 +602,12 @@ FktAus:
             ' All drawing above went to MBf.Graphics. Render is called once, after the last
             ' element.
             MBf.Render()
+            penhw.Dispose() : penbb.Dispose() : penhax.Dispose() : Brushhcp.Dispose()
+            penhaxl.Dispose() : penhbxl.Dispose() : penhsxl.Dispose() : FFGRNA.Dispose()
+            Bprsh.Dispose() : BGSBr.Dispose() : penwyxl.Dispose() : penryxl.Dispose()
+            penKTF.Dispose() : penbhk.Dispose() : ChText1.Dispose() : penrhk.Dispose() : ChText2.Dispose()
+            Fmzt.Dispose() : Fmzl.Dispose() : Fmzz.Dispose() : LBF.Dispose() : LBw.Dispose()
+            L23f.Dispose() : lBrush.Dispose() : lBrush1.Dispose() : SmFm1.Dispose()
             AusgABC()
             Grakt = "i"
         End If
