@@ -581,7 +581,7 @@ Partial Public Class Smdst
                     ' the same 31 px pitch, 7 px lower.
                     Kgy = ((i - 1) * 31) + 3
                     If ESmSAX(i, 0) < AKTW Then
-                        Exit Sub
+                        Continue For
                     End If
                     ii = 0
 
@@ -681,6 +681,13 @@ Partial Public Class Smdst
             Next
             MBfx.Render()
         End If
+        Brush.Dispose()
+        Zbf.Dispose()
+        brushb.Dispose()
+        brushc.Dispose()
+        brushk.Dispose()
+        sf.Dispose()
+        blaf.Dispose()
     End Sub
     Private Sub SmZa()
         If Grakt = "a" Then
@@ -710,6 +717,7 @@ Partial Public Class Smdst
                 Dim kPen As New Pen(myColor, 2.0F)
                 y = ((i - 1) * 31) + 10
                 e.Graphics.DrawEllipse(kPen, 0, y, 2, 2)
+                kPen.Dispose()
             End If
         Next
     End Sub
