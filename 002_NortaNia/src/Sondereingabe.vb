@@ -13,6 +13,8 @@ Public Class Sondereingabe
     Public UDtlbl1, ODtlbl1 As String                         '(neue) anteil.Variable
     Private einbl As Single = 0                               'Einblenden Sndrngb
     Private HlH As Integer = 0                                'Hilfswort
+    Private fnaB As Font = New Font("MicrosoftSF", 8.25, FontStyle.Bold)
+    Private fnaR As Font = New Font("MicrosoftSF", 8.25, FontStyle.Regular)
 
     'Sub neu mit neuer Basis:
     Public Sub Sondereing(ByVal zlnr As Integer)
@@ -61,6 +63,9 @@ Public Class Sondereingabe
         If EExDD(0) > 0 Then
             ESeDiTrm = EExDD(0)     'nur ersten Dividendenterm mit Dividendenhöhe übertragen
             ESeDivid = EOdiv(zlnr)     'Betrag für diesen Dividendenetrm
+        Else
+            ESeDiTrm = 0
+            ESeDivid = EOdiv(zlnr)
         End If
 
         Sozas()
@@ -223,26 +228,22 @@ Public Class Sondereingabe
     '
     'Labels:
     Private Sub SeInsert_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeInsert.MouseEnter
-        Dim fna As Font = New Font("MicrosoftSF", 8.25, FontStyle.Bold)
         SeInsert.Text() = "insert"
-        SeInsert.Font = fna
+        SeInsert.Font = fnaB
     End Sub
 
     Private Sub SeInsert_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeInsert.MouseLeave
-        Dim fna As Font = New Font("MicrosoftSF", 8.25, FontStyle.Regular)
-        SeInsert.Font = fna
+        SeInsert.Font = fnaR
         SeInsert.Text() = " insert"
     End Sub
 
     Private Sub SeUebern_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeUebern.MouseEnter
-        Dim fna As Font = New Font("MicrosoftSF", 8.25, FontStyle.Bold)
         SeUebern.Text = "accept"
-        SeUebern.Font = fna
+        SeUebern.Font = fnaB
     End Sub
 
     Private Sub SeUebern_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeUebern.MouseLeave
-        Dim fna As Font = New Font("MicrosoftSF", 8.25, FontStyle.Regular)
-        SeUebern.Font = fna
+        SeUebern.Font = fnaR
         SeUebern.Text = " accept"
     End Sub
 
@@ -627,6 +628,7 @@ Public Class Sondereingabe
         ELz(Soz) = ESelz            'Laufzeit
         EZins(Soz) = ESeZinsen      'Zins
         '
+        ESebur1 = CChar(thlp)
         EBUr1 = ESebur1
         'Daten für die Sondereingabe kopieren
         kopieren()
