@@ -298,7 +298,7 @@ Zerr:   '------------------------'
         BZins(6) = 1.8 : BZLfz(6) = 2000
         BZins(7) = 0.0 : BZLfz(7) = 0
         anz = dohlcMrkt.Zns.Lfzt.Length '<--- Anzahl enthaltene Datengruppen "Lfzt()"
-        If anz <= 0 Then KDiv() : GoTo Zzerr
+        If anz <= 0 Then GoTo Zzerr
         rm = dohlcMrkt.Zns.Lfzt(0)    '<--- Test 1. Gdgrpp-Lfz
         hdt = Val(rm)                 '<--- Laufzeit in Tagen
         ' If the first maturity is outside 1..5000 days, the defaults stay untouched.
