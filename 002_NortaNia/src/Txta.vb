@@ -891,7 +891,7 @@ Module Txta
 
         If System.IO.File.Exists(Glvar.Tp_25a) Then
 
-            Dim fs As New System.IO.FileStream(Glvar.Tp_25a, System.IO.FileMode.Open) ' die Daten auslesen
+            Dim fs As New System.IO.FileStream(Glvar.Tp_25a, System.IO.FileMode.Open, System.IO.FileAccess.Read) ' die Daten auslesen
             ' Without an encoding argument, StreamReader reads UTF-8 unless a byte-order mark
             ' names another encoding. Umlauts and accents in the translation files have to be
             ' stored that way to come through intact.
@@ -932,7 +932,7 @@ Module Txta
                 ' The second file is loaded into the same array from index 0. Ubsfix passes each
                 ' field's current value as the fallback. So a label found here overrides the first
                 ' file's text, and a label missing here keeps what the first pass gave it.
-                fs = New System.IO.FileStream(Glvar.Tp_25b, System.IO.FileMode.Open) ' die Daten auslesen
+                fs = New System.IO.FileStream(Glvar.Tp_25b, System.IO.FileMode.Open, System.IO.FileAccess.Read) ' die Daten auslesen
                 sr = New System.IO.StreamReader(fs)
                 zwa = 0
                 MLPAn(0) = ""
@@ -1219,6 +1219,7 @@ LL_0:
         TF9_11c = Ubsx("TF9_11c", TF9_11c, Sprache)
         TF9_11d = Ubsx("TF9_11d", TF9_11d, Sprache)
         TF9_11e = Ubsx("TF9_11e", TF9_11e, Sprache)
+        TF9_11f = Ubsx("TF9_11f", TF9_11f, Sprache)
         TF9_12 = Ubsx("TF9_12", TF9_12, Sprache)
 
         TF9_20a = Ubsx("TF9_20a", TF9_20a, Sprache)
@@ -1332,6 +1333,12 @@ LL_0:
         TCo_20e = Ubsx("TCo_20e", TCo_20e, Sprache)
         TCo_20f = Ubsx("TCo_20f", TCo_20f, Sprache)
         TCo_20g = Ubsx("TCo_20g", TCo_20g, Sprache)
+        TCo_50a = Ubsx("TCo_50a", TCo_50a, Sprache)
+        TCo_50b = Ubsx("TCo_50b", TCo_50b, Sprache)
+        TCo_50c = Ubsx("TCo_50c", TCo_50c, Sprache)
+        TCo_50da = Ubsx("TCo_50da", TCo_50da, Sprache)
+        TCo_50db = Ubsx("TCo_50db", TCo_50db, Sprache)
+        TCo_50e = Ubsx("TCo_50e", TCo_50e, Sprache)
         TCo_50f = Ubsx("TCo_50f", TCo_50f, Sprache)
         TCo_50g = Ubsx("TCo_50g", TCo_50g, Sprache)
         TCo_50h = Ubsx("TCo_50h", TCo_50h, Sprache)
