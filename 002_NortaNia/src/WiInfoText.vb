@@ -7,7 +7,8 @@ Public Class WiInfoText
         ' Without the file, clicking leaves the clipboard unchanged.
         If System.IO.File.Exists(Glvar.Tp_20T) Then
             ' An empty file makes Clipboard.SetText throw.
-            Clipboard.SetText(My.Computer.FileSystem.ReadAllText(Glvar.Tp_20T))
+            Dim infoText As String = My.Computer.FileSystem.ReadAllText(Glvar.Tp_20T)
+            If Not String.IsNullOrEmpty(infoText) Then Clipboard.SetText(infoText)
         End If
 
     End Sub
