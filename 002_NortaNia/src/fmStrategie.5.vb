@@ -281,7 +281,7 @@ Partial Public Class fmStrategie
     Private Sub COStrike_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles COStrike1.KeyDown, COStrike2.KeyDown, COStrike3.KeyDown, COStrike4.KeyDown, COStrike5.KeyDown, COStrike6.KeyDown, COStrike7.KeyDown, COStrike8.KeyDown, COStrike9.KeyDown, COStrike10.KeyDown, COStrike11.KeyDown, COStrike12.KeyDown, COStrike13.KeyDown, COStrike14.KeyDown, COStrike15.KeyDown, COStrike16.KeyDown
         If ESeSe <> "a" And Sht <> "i" Then
             Dim pos As String = sender.name.ToString
-            Dim itx As String = Trim(Mid(pos, 6, 2))
+            Dim itx As String = Trim(Mid(pos, 9, 2))
             Vali(itx)
             If e.KeyCode = Keys.Enter Then
 
