@@ -149,8 +149,8 @@ Partial Public Class fmStrategie
     End Sub
     Private Sub DynTgpk_MouseEnter(sender As Object, e As EventArgs) Handles DynTgpk.MouseEnter
         DynTgpk.Image = HFStart.Trade_Button_F1_hooverR
-        Dim X = CKNsyn.Location.X
-        Dim Y = CKNsyn.Location.Y - 50
+        Dim X = DynTgpk.Location.X
+        Dim Y = DynTgpk.Location.Y - 50
         FormToolTip.TTa(33, X, Y)
     End Sub
     Private Sub DynTgpk_MouseLeave(sender As Object, e As EventArgs) Handles DynTgpk.MouseLeave
@@ -359,9 +359,9 @@ Partial Public Class fmStrategie
     End Sub
 
     Sub SwapOptionRows(ByVal fromIdx As Integer, ByVal toIdx As Integer)
-        ' EAPosi follows the row being carried. Across the chain of swaps in MoveOptionRow, it
-        ' stays on that row until it reaches toIdx.
-        If (Glvar.EAPosi = fromIdx) Then Glvar.EAPosi = toIdx
+        ' EAPosi follows its row: the row at fromIdx takes it to toIdx, and the row at toIdx takes
+        ' it back to fromIdx. Across the chain of swaps in MoveOptionRow, it stays on its row.
+        If (Glvar.EAPosi = fromIdx) Then Glvar.EAPosi = toIdx Else If (Glvar.EAPosi = toIdx) Then Glvar.EAPosi = fromIdx
         Dim HVETra As Char					' Write Buy/Sell
         Dim HVEObs As Char					' Option/Stock
         Dim HVEOPC As Char					' PUT oder CALL
