@@ -752,7 +752,7 @@ Public Class frmAuswahl
                     Y = Glvar.VhistMa
                     DT = frmHistVola.TagD(Glvar.RegaDatum)
                     Vtg = 0
-                    Vhh = frmHistVola.HistVolaBer(Glvar.VhistMa, Glvar.RegaDatum, Vtg, 0)
+                    Vhh = frmHistVola.HistVolaBer(Glvar.VhistMa, DT, Vtg, 0)
                     If Vhh > 0 Then
                         F2LbhvErg.Text = Format(Vhh, "0.00") & "%"
                     End If
