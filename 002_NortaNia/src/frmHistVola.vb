@@ -997,7 +997,7 @@ Public Class frmHistVola
 
         Dim DateInx() As Single
         Dim Ado As Single
-        ReDim DateInx(Mm - 1)
+        ReDim DateInx(Mm)
         Dim Mf() As Single
 
         Glvar.Bghdt = Glvar.Bghdt
