@@ -166,11 +166,13 @@ Public Class frmOPZerl
         xxx = 62
         yyy = 62
 
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xxx, yyy, xxx + 410, yyy)
+        Using HPen As New Pen(Hblau1, 1)
+            e.Graphics.DrawLine(HPen, xxx, yyy, xxx + 410, yyy)
 
-        xxx = 540
-        yyy = 62
-        e.Graphics.DrawLine(New Pen(Hblau1, 1), xxx, yyy, xxx + 410, yyy)
+            xxx = 540
+            yyy = 62
+            e.Graphics.DrawLine(HPen, xxx, yyy, xxx + 410, yyy)
+        End Using
         '_________________________________________________________________________________
         xxx = 67
         yyy = 70
@@ -304,7 +306,9 @@ Public Class frmOPZerl
 
         xxx = 537
         yyy = 505
-        e.Graphics.DrawLine(New Pen(Hblau2, 1), xxx, yyy, xxx + 440, yyy)
+        Using HPen2 As New Pen(Hblau2, 1)
+            e.Graphics.DrawLine(HPen2, xxx, yyy, xxx + 440, yyy)
+        End Using
 
     End Sub
     Private Sub KdSpLg_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles KdSpLg.MouseEnter
@@ -347,13 +351,15 @@ Public Class frmOPZerl
             xxx = 63
             yyy = 18
 
-            e.Graphics.FillRectangle(New SolidBrush(Hgf1), xst, yst, xxx, yyy)
-            ' Darker top and left edges with white right and bottom edges give the box a sunken
-            ' look.
-            e.Graphics.DrawLine(New Pen(HoRa1, 1), xst, yst, xst + xxx, yst)
-            e.Graphics.DrawLine(New Pen(VrRa1, 1), xst + xxx, yst, xst + xxx, yst + yyy)
-            e.Graphics.DrawLine(New Pen(HuRa1, 1), xst, yst + yyy, xst + xxx, yst + yyy)
-            e.Graphics.DrawLine(New Pen(VlRa1, 1), xst, yst, xst, yst + yyy)
+            Using HgBr As New SolidBrush(Hgf1), PHo As New Pen(HoRa1, 1), PVr As New Pen(VrRa1, 1), PHu As New Pen(HuRa1, 1), PVl As New Pen(VlRa1, 1)
+                e.Graphics.FillRectangle(HgBr, xst, yst, xxx, yyy)
+                ' Darker top and left edges with white right and bottom edges give the box a sunken
+                ' look.
+                e.Graphics.DrawLine(PHo, xst, yst, xst + xxx, yst)
+                e.Graphics.DrawLine(PVr, xst + xxx, yst, xst + xxx, yst + yyy)
+                e.Graphics.DrawLine(PHu, xst, yst + yyy, xst + xxx, yst + yyy)
+                e.Graphics.DrawLine(PVl, xst, yst, xst, yst + yyy)
+            End Using
             e.Graphics.DrawString(Atxt, Scht1a, Schf3a, xst + xxx - 2 - Leng * 6, yst + 2)
         End If
     End Sub
