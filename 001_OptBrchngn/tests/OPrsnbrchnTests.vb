@@ -85,4 +85,32 @@ Public Class OPrsnbrchnTests
         z2 = Preis(z2)
         Assert.Equal("e"c, z2.Erg)
     End Sub
+
+    <Fact>
+    Public Sub AmericanOptionIsWorthAtLeastItsExerciseValue()
+        ' Deep in the money the put is exercised at once: 100 - 50.
+        Dim p As ODaten = Option1("DEEO35A_1A", "P"c)
+        p.KUl = 50 : p.UBgl = 50
+        p = Preis(p)
+        Assert.Equal("o"c, p.Erg)
+        Assert.InRange(p.Pr, 49.999, 50.001)
+        ' A proportional dividend of 20 % at the first step: the call is exercised before it, 100 - 50.
+        Dim ob As New OptBrchngn.OptBrchngn
+        Dim c As Single = ob.LeisenReimerBinomial("k"c, "A"c, "C"c, 100, 50, 1, 0.05, 0.05, 0.2, 1, New Single() {0.01F}, New Single() {0.2F}, 51)(0)
+        Assert.InRange(c, 49.99, 50.01)
+    End Sub
+
+    <Fact>
+    Public Sub OnTheExpiryDayTheIVIsZeroAndTheDeductionLeavesNoNaN()
+        Dim ob As New OptBrchngn.OptBrchngn
+        Dim zo As ODaten = Option1("DEEO35E_1A", "C"c)
+        zo.hdt = &H20240715 : zo.Prjd = &H20240715 : zo.VrfM = 0 : zo.Pr = 0
+        ob.IVbrchn(zo)
+        Assert.Equal("o"c, zo.Erg) : Assert.Equal(0.0F, zo.IV)
+        ' Dividend as a deduction (third letter "C"), priced by the minute on the expiry day.
+        Dim c As ODaten = Option1("DECO35E_1A", "C"c)
+        c.hdt = &H20240715 : c.Prjd = &H20240715 : c.VrfM = 600 : c.IDiv = 1 : c.Gr = "a"c
+        c = Preis(c)
+        Assert.False(Single.IsNaN(c.Pr) Or Single.IsNaN(c.Delta), "price " & c.Pr & ", delta " & c.Delta)
+    End Sub
 End Class

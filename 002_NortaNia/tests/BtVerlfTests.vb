@@ -91,4 +91,11 @@ Public Class BtVerlfTests
         Assert.True(Bt.Visible)
         Zu()
     End Sub
+
+    <Fact>
+    Public Sub AFlatSeriesGetsAnAxisWithASpan()
+        ' Both ends 1000000: a widening by 0.0001 is lost in single precision.
+        Dim a As Single() = New BtVerlf().dGskalier({1000000.0F, 1000000.0F, 0, 0, 0})
+        Assert.True(a(2) <= 1000000.0F And a(3) > 1000000.0F, a(2) & " - " & a(3))
+    End Sub
 End Class

@@ -294,4 +294,9 @@ Public Class DialogeTests
         Assert.False(t.Visible)
         Zu()
     End Sub
+
+    <Fact>
+    Public Sub TradingMinutesOfAFourDigitEntryAreRead()
+        Assert.Equal(1439.0F, KundenspezEinstlngn.Tageshandelzeit("FBRSE_8", "ETH"))
+    End Sub
 End Class

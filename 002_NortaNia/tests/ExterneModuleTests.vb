@@ -173,4 +173,21 @@ Public Class ExterneModuleTests
         Assert.Equal("http://tools.example/ORD/ordermodule.html", Glvar.RCDldURL1)
         Assert.True(NortaNia.My.MyProject.Forms.FormRC1.Visible)
     End Sub
+
+    <Fact>
+    Public Sub PathFilesEndingInALineEndStartTheModulesToo()
+        Dim f As fmStrategie = Oeffne(False)
+        For Each m As String In {"Ordermodul", "Advisor", "apimodul"}
+            File.AppendAllText(Path.Combine(V, m & "pfad.txt"), vbCrLf)
+        Next
+        Klick(f.OrdmB)
+        Warte(Function() File.Exists(Path.Combine(S, "StrOrdAck_1.txt")))
+        Assert.True(File.Exists(Path.Combine(S, "StrOrdAck_1.txt")))
+        Klick(f.AdvmB)
+        Warte(Function() Glvar.EKA(1) = 2)
+        Assert.Equal(2, Glvar.EKA(1))
+        Klick(f.CBIB)
+        Warte(Function() Glvar.EXADV = "y")
+        Assert.Equal("a", Glvar.EAPIModus)
+    End Sub
 End Class

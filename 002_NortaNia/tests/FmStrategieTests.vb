@@ -280,6 +280,14 @@ Public Class FmStrategieTests
     End Sub
 
     <Fact>
+    Public Sub RatesFromZeroToBelowFiftyPercentAreTaken()
+        Dim f As fmStrategie = Oeffne()
+        Tippe(f.COZins1, "0")
+        Tippe(f.COZins1, "60")
+        Assert.Equal(0.0F, Glvar.EZins(1))
+    End Sub
+
+    <Fact>
     Public Sub BovespaResynchronisationFollowsTheContractIds()
         Dim f As fmStrategie = Oeffne()
         ' B3 day files (segment FBRSE_10) made from two demo days, each option with its contract ids.
@@ -309,5 +317,24 @@ Public Class FmStrategieTests
         Assert.Equal(&H20240322, Glvar.EOHdt(1))
         Assert.Equal(18250.0F, Glvar.ESt(1))
         Assert.Equal((565.9 - 457.3) * 5, Glvar.EVortrag, 1)
+    End Sub
+
+    <Fact>
+    Public Sub PasteOfAnotherUnderlyingKeepsTheCarryOver()
+        Dim f As fmStrategie = Oeffne()
+        Tippe(f.CKVortrag, "100")
+        Maus(f.CKCopy)
+        Tippe(f.CKVortrag, "0")
+        Markt(f, &H20240322, "DEMO AG")
+        Maus(f.CKCopy, MouseButtons.Right)                     ' another ISIN: nothing is pasted
+        Assert.Equal(0.0F, Glvar.EVortrag)
+    End Sub
+
+    <Fact>
+    Public Sub MovingARowTakesTheExercisedLegAlong()
+        Dim f As fmStrategie = Oeffne()
+        Glvar.EAPosi = 4
+        f.MoveOptionRow(2, 5)                                  ' rows 3 to 5 move up by one
+        Assert.Equal(3, Glvar.EAPosi)
     End Sub
 End Class

@@ -176,4 +176,13 @@ Public Class Form12Tests
             Directory.Delete(Path.Combine(Www, "PELLANIA", "STRATEGIEN_DEMO"), True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub VersionFileWithoutItsTwoColonsIsFetchedAgain()
+        Dim f As Form12 = Oeffne("K"c)
+        File.WriteAllText(Glvar.Tp_20, "ohne Trenner")
+        Assert.Equal("o"c, f.VersVergl())
+        Assert.Contains("Versionsnummer:", File.ReadAllText(Glvar.Tp_20))
+        Zu()
+    End Sub
 End Class

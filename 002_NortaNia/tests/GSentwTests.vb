@@ -297,4 +297,15 @@ Public Class GSentwTests
         Dim d As Double = k * 18000 * (Math.Exp(0.04 * Glvar.GP9Rz / 365 / 2) - 1), e As Double = k * (18000 - Glvar.EBKU(1)) + d
         Assert.InRange(CDbl(Split(g.GP9LWb.Text, " ")(1)), e - d / 20, e + d / 20)
     End Sub
+
+    <Fact>
+    Public Sub IVAtTheUnderlyingIsReadAlsoOutsideTheMiddleStrikes()
+        ' Strikes 90 to 130 with IVs 30 to 24: below the first, above the last, between the last two.
+        For Each u As Single() In {New Single() {80, 30, 30}, New Single() {140, 24, 24}, New Single() {125, 24, 25.5}}
+            Dim op As New GSstrukt.ODaterw With {.Nlue = "a"c, .Stka = "i"c, .IVa = "i"c, .IVg = "i"c, .KuIVa = "a"c, .Boerse = "X", .Stk = 100, .Ulk = u(0),
+                .Stks = New Single(1000) {}, .IV = New Single(1000) {}, .IdCtr = New String(1000) {}}
+            Array.Copy({90.0F, 100, 110, 120, 130}, op.Stks, 5) : Array.Copy({30.0F, 28, 26, 25, 24}, op.IV, 5)
+            Assert.InRange(GSstrukt.OpDaktualerw(op).KuIVB, u(1), u(2))
+        Next
+    End Sub
 End Class

@@ -58,4 +58,10 @@ Public Class OTDatabaseTTests
         Assert.Equal(G0.iOpt(1).CPr, G1.iOpt(1).CPr)
         Assert.Equal(G0.KFt(0).FPr, G1.KFt(0).FPr)
     End Sub
+
+    <Fact>
+    Public Sub SeriesOfADayWithoutDataGiveTheFailureMark()
+        Glvar.EBrse = "EUREX_1" : Glvar.EISIN = "DE000DMX0004" : Glvar.RegKfA = "K"c
+        Assert.Equal(-1.0F, IORtn.OptSer(&H20240323, &H20240419, 0, "E", "Stk")(0))
+    End Sub
 End Class
