@@ -8,13 +8,13 @@ Partial Module Ausgabe
     ''' </summary>
     Public Sub Ausg()
         'Ausgabe der Optionsscheintabelle und der wesentlichen Daten
-        Static Fnt7 As New Font("MicrosoftSF", 8.25, FontStyle.Regular)
+        Static Fnt7 As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         ' FntD7 and FntD7s share family, size and style but are separate objects. If the family is
         ' not installed, the Font constructor substitutes another family, so the look can differ
         ' between machines.
-        Static FntD7 As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
-        Static Fntk As New Font("MicrosoftSF", 7.25, FontStyle.Regular)
-        Static FntD7s As New Font("MicrosoftSF", 8.25, FontStyle.Bold)
+        Static FntD7 As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+        Static Fntk As New Font("Microsoft Sans Serif", 7.25, FontStyle.Regular)
+        Static FntD7s As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         ' Bi, Ama and StrtegFarbe hold the same RGB value; changing one leaves the others
         ' unchanged. tAma has lower values in every channel.
         Dim Bi As Color = Color.FromArgb(12, 9, 157)

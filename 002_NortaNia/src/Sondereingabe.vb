@@ -13,8 +13,8 @@ Public Class Sondereingabe
     Public UDtlbl1, ODtlbl1 As String                         '(neue) anteil.Variable
     Private einbl As Single = 0                               'Einblenden Sndrngb
     Private HlH As Integer = 0                                'Hilfswort
-    Private fnaB As Font = New Font("MicrosoftSF", 8.25, FontStyle.Bold)
-    Private fnaR As Font = New Font("MicrosoftSF", 8.25, FontStyle.Regular)
+    Private fnaB As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+    Private fnaR As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
     'Sub neu mit neuer Basis:
     Public Sub Sondereing(ByVal zlnr As Integer)
