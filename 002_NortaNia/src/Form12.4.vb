@@ -694,14 +694,9 @@ Partial Public Class Form12
         End If
     End Sub
 
-    Public Sub client_DownloadDataCompleted(ByVal sender As Object,
-                   ByVal e As System.Net.DownloadDataCompletedEventArgs)
-        wrtdld = "s"c                                                'wrtdld = "s" bedeutet: Download beendet 
-    End Sub
-
-    Private Sub client_DownloadFileCompleted(ByVal sender As Object,
+    Public Sub client_DownloadFileCompleted(ByVal sender As Object,
                    ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-        wrtdld = "s"c                                                'wrtdld = "s" bedeutet: Download beendet
+        wrtdld = "s"c                                                'wrtdld = "s" bedeutet: Download beendet 
     End Sub
 
     Private Sub TimerInt_Tick(sender As Object, e As EventArgs) Handles TimerInt.Tick
