@@ -12,13 +12,9 @@ Module NeusynchrBovespa '22.09.19 Durch synchronem Optionspreis muss Endkurs erg
         Dim sLz = {EBLz(0), EBLz(1), EBLz(2)}
         Dim KsvMworg() As Single = UnderlSynchBov(HTNsy, 1)
         Dim i As Single
-        If KsvMworg(0) = 0 Then
-            For k = 1 To 2
-                EBHdt(k) = sHdt(k) : EBKU(k) = sKU(k) : EBzins(k) = sZins(k) : EBLz(k) = sLz(k)
-            Next k
-            Return BUls
-        End If
-        Dim VerDiv() As Single = OptSynchBov(HTNsy) '--------- Optionen synchron machen ----------
+        ' A failed underlying sync skips the options; either failure restores the underlyings.
+        Dim VerDiv() As Single = KsvMworg
+        If KsvMworg(0) <> 0 Then VerDiv = OptSynchBov(HTNsy) '--------- Optionen synchron machen ----------
         If VerDiv(0) = 0 Then
             For k = 1 To 2
                 EBHdt(k) = sHdt(k) : EBKU(k) = sKU(k) : EBzins(k) = sZins(k) : EBLz(k) = sLz(k)
