@@ -270,10 +270,10 @@ Module AGIT
                 EBHdt(s) = EHdt
                 ' A base leg still on the old multiplier takes the new one. A leg on another
                 ' multiplier keeps it and has its contracts scaled by new / old: old 100, new 10
-                ' and 50 contracts give 5.
+                ' and 50 contracts give 5. Without an old multiplier (0) the contracts stay.
                 If BzvInputAlt = EBBzvh(s) Then
                     EBBzvh(s) = BzvO
-                Else
+                ElseIf BzvInputAlt <> 0 Then
                     Dim Fa As Single
                     Fa = BzvO / BzvInputAlt
                     Fa *= CSng(EBKA(s))
@@ -1966,10 +1966,10 @@ Module AGIT
             grWT = Wt2
             kle = Wt2 - Wt1
         End If
-        ' The tolerance is relative to the larger value. 100 and 100.1 differ by 0.1, which is
-        ' under 100.1 / 500 = 0.2002, so 0 is returned. 100 and 101 differ by 1, so -1 is
-        ' returned.
-        If kle > (grWT / 500.0) Then
+        ' The tolerance is relative to the size of the larger value. 100 and 100.1 differ by 0.1,
+        ' which is under 100.1 / 500 = 0.2002, so 0 is returned. 100 and 101 differ by 1, so -1
+        ' is returned.
+        If kle > Math.Abs(grWT / 500.0) Then
             zurueck = -1
         End If
 

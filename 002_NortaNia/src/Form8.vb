@@ -54,7 +54,7 @@ Public Class Form8
         NSpeicherpfad.Text = Glvar.BPfadsp
         Dim notiz As String = Glvar.BNotiztext
         ' Stored notes use "|" as the line break, so a literal "|" returns as a break.
-        notiz = notiz.Replace("|", vbLf)
+        notiz = notiz.Replace("|", vbCrLf)
         notiz = notiz.Replace("|", vbLf)
         Notizentext.Text = notiz
         Me.Refresh()
@@ -65,8 +65,8 @@ Public Class Form8
     End Sub
 
     Private Sub Form8_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        ' Each CR and each LF becomes "|"; Load turns them back into breaks.
-        Glvar.BNotiztext = Notizentext.Text.Replace(vbCr, "|").Replace(vbLf, "|").Replace(vbCrLf, " ")
+        ' Each line break (CR LF, or a lone CR or LF) becomes one "|"; Load turns them back into breaks.
+        Glvar.BNotiztext = Notizentext.Text.Replace(vbCrLf, "|").Replace(vbCr, "|").Replace(vbLf, "|")
         Glvar.Frm8an = "n"c
     End Sub
 

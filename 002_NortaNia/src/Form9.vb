@@ -40,7 +40,7 @@ Public Class Form9
 
     ''' <summary>
     ''' KeyUp stores the text as typed. Here all spaces are stripped before the six FTP and HTTP
-    ''' values are kept. The HTTP fields are copied only at this point.
+    ''' values are kept.
     ''' </summary>
     Private Sub Form9_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         FTPUsernamem = FTPUsername.Text
@@ -211,7 +211,7 @@ Public Class Form9
         ' Applies the FTP field visibility for the current upload mode.
         Call F9Tviunvi()
     End Sub
-    Private Sub FTPUsername_Keyup(sender As Object, e As KeyEventArgs) Handles FTPUsername.KeyUp, FTPPassword.KeyUp, FTPAdresse.KeyUp, FTPFilename.KeyUp
+    Private Sub FTPUsername_Keyup(sender As Object, e As KeyEventArgs) Handles FTPUsername.KeyUp, FTPPassword.KeyUp, FTPAdresse.KeyUp, FTPFilename.KeyUp, HTTPAdresse.KeyUp, HTTPFilename.KeyUp
         Dim fh1 As String = sender.name.ToString
         If fh1 = "FTPUsername" Then FTPUsernamem = FTPUsername.Text
         If fh1 = "FTPPassword" Then FTPPasswordm = FTPPassword.Text

@@ -324,7 +324,7 @@ Module Smerst
             DY = Val("&H" & Dta3)
         End If
 
-        If Not (DT >= 1 And DT <= 49 And DM >= 1 And DM <= 18 And DY >= 8192 And DY <= 8229) Then
+        If Not (DT >= 1 And DT <= 49 And DM >= 1 And DM <= 18 And DY >= 8192 And DY <= 8345) Then
             SmZtpktB = "e"
         Else
             ' Date parts are read as hexadecimal and joined year-month-day before the day
@@ -389,9 +389,9 @@ Module Smerst
 
         SkrwAd = Abs(ESmpkr - ESmskr)
         SlrwAd = Abs(ESmplr - ESmslr)
-        ' Arrays are reference types, so after this assignment ESmZiTBC and EsmZiTA share one
-        ' array until one is reassigned.
-        If SkrwAd < 0.001 And SlrwAd < 0.001 Then ESmZiTBC = EsmZiTA : Exit Function
+        ' ESmZiTBC gets a copy of EsmZiTA, so that a later run writing target rates into it leaves
+        ' the current rates alone.
+        If SkrwAd < 0.001 And SlrwAd < 0.001 Then ESmZiTBC = EsmZiTA.Clone : Exit Function
 
         WRr = ESmSlOT - ESmSkOT
 
@@ -692,8 +692,7 @@ SysErr:
 
     ''' <summary>
     ''' Returns the ATM IV per series (index 1..16) from the table chosen by SmABC. With Znr &gt; 0
-    ''' it forces mode "O", sets the underlying to Udl, and returns right after the first tracked
-    ''' series it processes.
+    ''' it forces mode "O", sets the underlying to Udl, and computes series Znr alone.
     ''' </summary>
     Public Function SmIVatmTABC(ByVal SmABC As String, ByVal Znr As Integer, ByVal Udl As Single) As Single()
         Dim P As Integer, Y As Integer
@@ -701,7 +700,7 @@ SysErr:
         Dim S0 As GSstrukt.ODaterw
 
         For P = 1 To 16
-            If ETra(P) = "a" Then
+            If ETra(P) = "a" And (Znr = 0 Or Znr = P) Then
 
                 S0 = OpzinStrukterw(P)
                 S0.IVa = EOPC(P)
@@ -801,8 +800,9 @@ SysErr:
 
         Dim Teler As Single
 
-        ' (OATLM / oiaatm) - 1 equals 1 / oiaatm. Example: IVatm 24 and ATM 20 give 0.25.
-        Dim OAtiATm As Single = (OATLM / oiaatm) - 1
+        ' (OATLM / oiaatm) - 1 equals 1 / oiaatm. Example: IVatm 24 and ATM 20 give 0.25. Equal
+        ' IVs, as on a flat curve, give 0, so the wings keep their distance from ATM.
+        Dim OAtiATm As Single = If(oiaatm = 0, 0, (OATLM / oiaatm) - 1)
         Dim Pkyh, AtOBs As Single, Zeitwt As Single
         ' The argument is at least 1 because ESmBt < ESmSlAT. Example: 60 / 45 gives a divisor of
         ' about 1.155.
@@ -1255,6 +1255,13 @@ SysErr:
                 Y = EKU(P)
                 pt5 = 0
 
+                YKup = ESmFXW ' Ziel Kurs Lagerkurs Bestand
+                If ESmabPr = "p" Then YKup = Y + (Y / 100) * ESmFXW ' Fallweise prozentual
+
+                ' Example: price 50 and -20 % gives 40. The target never drops below a tenth of
+                ' the price.
+                If YKup < (Y / 10) Then YKup = (Y / 10) ' Strike geht gegen 0... ..
+
                 If ESmKsM <> "i" Then ' PtK  !!!!!!
 
                     UaKu = 0 : Do : UaKu += 1 : Loop Until ESmStB(P, UaKu) = 0 : Mlwb = UaKu - 1
@@ -1281,7 +1288,7 @@ SysErr:
 
                     ' Der eigene Kursfor..
                     For UaKu = 0 To Mlwb ' Kursfingerabdruck
-                        If ESmStB(P, UaKu) > ESmFXW Then
+                        If ESmStB(P, UaKu) > YKup Then
                             If UaKu < 3 Then
                                 UaKu = 2
                             ElseIf UaKu >= Mlwb Then
@@ -1296,19 +1303,12 @@ SysErr:
 
                     ' pt5 is the IVBh difference between the target price and the current price,
                     ' added to every node below.
-                    pt5 = IORtn.SmKintp(Xwert, Ywert, ESmFXW) - NurfDLW
+                    pt5 = IORtn.SmKintp(Xwert, Ywert, YKup) - NurfDLW
 
                     ' pt5 = DLW Formelband Kurve !! NEU!! )
                 End If
 
                 Y = EKU(P)
-
-                YKup = ESmFXW ' Ziel Kurs Lagerkurs Bestand
-                If ESmabPr = "p" Then YKup = Y + (Y / 100) * ESmFXW ' Fallweise prozentual
-
-                ' Example: price 50 and -20 % gives 40. The target never drops below a tenth of
-                ' the price.
-                If YKup < (Y / 10) Then YKup = (Y / 10) ' Strike geht gegen 0... ..
 
                 ' Strikes are scaled by YXls (0.8 in the example), and each original strike reads
                 ' its IV from the scaled grid at the nearest midpoint.
@@ -1358,7 +1358,8 @@ SysErr:
                 Next
 
                 ' From the top, find the last node that rises above its left neighbour. Every node
-                ' from there to the end is set to its value.
+                ' from there to the end is set to its value. A curve that never rises keeps its
+                ' nodes.
                 For UaKu = OaKu To 1 Step -1
 
                     AbtTLU = ESmIVB(P, UaKu)
@@ -1366,9 +1367,11 @@ SysErr:
                     If ESmIVB(P, UaKu - 1) < AbtTLU Then Hzwert = AbtTLU : Exit For
                 Next
 
-                For ZTU = UaKu To OaKu
-                    ESmIVB(P, ZTU) = Hzwert
-                Next ' Eigenkoeziant Horizontal..
+                If UaKu > 0 Then
+                    For ZTU = UaKu To OaKu
+                        ESmIVB(P, ZTU) = Hzwert
+                    Next ' Eigenkoeziant Horizontal..
+                End If
             End If
         Next
 

@@ -63,6 +63,7 @@ Partial Public Class fmStrategie
         Top = YForm1
         If Stinit.Strst() = "Error" Then
             Close()
+            Exit Sub
         End If
         GP9MHi = "last"
         GP9MDHi = "last"

@@ -85,6 +85,19 @@ Public Class DialogeTests
     End Sub
 
     <Fact>
+    Public Sub NotesTypedWithEnterKeepOneBreakEach()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CKNotiz)
+        NortaNia.My.MyProject.Forms.Form8.Notizentext.Text = "Hedge" & vbCrLf & "bis Mai"
+        Klick(NortaNia.My.MyProject.Forms.Form8.CKSchliessen)
+        Assert.Equal("Hedge|bis Mai", Glvar.BNotiztext)
+        Klick(f.CKNotiz)
+        Assert.Equal({"Hedge", "bis Mai"}, NortaNia.My.MyProject.Forms.Form8.Notizentext.Lines)
+        Zu()
+    End Sub
+
+    <Fact>
     Public Sub TimeValueSplitsIntoInterestAndVolatilityParts()
         Programm.Neu()
         Dim f As fmStrategie = Oeffne()
@@ -198,6 +211,69 @@ Public Class DialogeTests
     End Sub
 
     <Fact>
+    Public Sub SimulatedMoveOfTheUnderlyingKeepsAFallingSkew()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CKSmile)
+        Dim s As Smdst = NortaNia.My.MyProject.Forms.Smdst
+        Klick(s.SmKS, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Glvar.ESmFXW = Glvar.EKU(1) * 1.02F         ' the mouse 2 % above the price
+        Assert.Equal("o"c, Smerst.KuSmSim())
+        Assert.True(Glvar.ESmIVB(1, 0) > Glvar.ESmIVB(1, 8))   ' the demo skew falls from 17000 to 19000
+        Klick(s.SmabPr)                              ' the axis in percent
+        Glvar.ESmFXW = 0                             ' no change of the price
+        Smerst.KuSmSim()
+        Assert.Equal(Glvar.ESmIVBh(1, 4), Glvar.ESmIVB(1, 4), 3)
+        Zu()
+    End Sub
+
+    <Fact>
+    Public Sub ChangedTargetRateLeavesTheCurrentRates()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CKSmile)
+        Dim s As Smdst = NortaNia.My.MyProject.Forms.Smdst
+        Tippe(s.Smpkr, "5")
+        Assert.Equal(5.0F, Glvar.ESmZiTBC(1))
+        Assert.Equal(Glvar.EZins(1), Glvar.EsmZiTA(1))
+        Zu()
+    End Sub
+
+    <Fact>
+    Public Sub WingReferenceIsReadOnTheNearestSeriesInAnySlot()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.COTrade2)
+        FmStrategieTests.Waehle(f.COVerf2, "19.04.24")
+        Klick(f.CKSmile)
+        Assert.Equal(2, Glvar.ESmZikO)
+        Assert.True(Smerst.SmIVatmTABC("TAg", 2, Glvar.EKU(2))(2) > 0)
+        Zu()
+    End Sub
+
+    <Fact>
+    Public Sub AFlatSmileStaysFlatUnderTheWings()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CKSmile)
+        Dim Atm As Single = Glvar.ESmatmTA(1)
+        For k As Integer = 0 To 8
+            Glvar.ESmIVAg(1, k) = Atm : Glvar.ESmIVBg(1, k) = Atm
+        Next
+        GetType(Glvar).Assembly.GetType("NortaNia.Smerst").GetMethod("SmpIVabTB", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+        Assert.Equal(Atm, Glvar.ESmIVBg(1, 0))
+        Zu()
+    End Sub
+
+    <Fact>
+    Public Sub HorizonDateAfter2025IsTaken()
+        Glvar.ESmSlAst = &H20261215 : Glvar.ESmSlAT = 100         ' quote date and days to the nearest expiry
+        NortaNia.My.MyProject.Forms.Smdst.SmBt.Text = "15.01.27"
+        Assert.Equal("o"c, Smerst.SmZtpktB())
+        Assert.Equal(31, Glvar.ESmBt)
+    End Sub
+
+    <Fact>
     Public Sub SondereingabeSetsALegOffTheChain()
         Programm.Neu()
         Dim f As fmStrategie = Oeffne()
@@ -256,6 +332,20 @@ Public Class DialogeTests
         Assert.Equal("http://upload.example/strat/", Glvar.HTTPAdressem)
         Assert.Equal("ftp.example", Glvar.FTPAdressem)
         Assert.Equal("n"c, Glvar.Frm9an)
+        Zu()
+    End Sub
+
+    <Fact>
+    Public Sub TypedUploadAddressOutlastsARedrawOfTheSettings()
+        Programm.Neu()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CKEinstellungen)
+        Dim s As Form9 = NortaNia.My.MyProject.Forms.Form9
+        s.HTTPAdresse.Text = "http://upload.example/"
+        Klick(s.HTTPAdresse, "OnKeyUp", New KeyEventArgs(Keys.OemQuestion))
+        Klick(s.CbAuslSpeed)                       ' redraws every field from the stored values
+        Assert.Equal("http://upload.example/", s.HTTPAdresse.Text)
+        Klick(s.CKSchliessen)
         Zu()
     End Sub
 

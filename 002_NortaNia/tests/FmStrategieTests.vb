@@ -215,6 +215,27 @@ Public Class FmStrategieTests
     End Function
 
     <Fact>
+    Public Sub UnderlyingLegWithoutAnOldMultiplierKeepsItsContracts()
+        Dim f As fmStrategie = Oeffne()
+        Klick(f.CBTrade1)
+        Glvar.EBzvO = 0                                        ' as a strategy file without the options' multiplier
+        Dim K As Integer = Glvar.EBKA(1)
+        Dim Fehler As Exception = Nothing
+        Dim h As New Threading.ThreadExceptionEventHandler(Sub(o, a) Fehler = a.Exception)
+        AddHandler Application.ThreadException, h
+        Markt(f, &H20240319, "DEMO AG")
+        RemoveHandler Application.ThreadException, h
+        Assert.Null(Fehler)
+        Assert.Equal(K, Glvar.EBKA(1))
+    End Sub
+
+    <Fact>
+    Public Sub EqualNegativeValuesAreNoChange()
+        Assert.Equal(0, AGIT.UnterschiedEundS(-20.5F, -20.5F))
+        Assert.Equal(-1, AGIT.UnterschiedEundS(-20.5F, -22.0F))
+    End Sub
+
+    <Fact>
     Public Sub SnapshotSavedAndLoadedBackIsEqual()
         Dim f As fmStrategie = Oeffne()
         Markt(f, &H20240319, "DEMO AG")
